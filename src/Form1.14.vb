@@ -1,0 +1,249 @@
+Imports System
+Imports System.Runtime.InteropServices
+Imports System.Drawing.Printing
+Imports Microsoft.Office.Interop
+Imports Microsoft.Office.Interop.Word
+Imports System.IO
+Imports Excel = Microsoft.Office.Interop.Excel
+
+Partial Public Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Private Sub ButtonPrint_Click(sender As Object, e As EventArgs) Handles ButtonPrint.Click
+
+        ' The list holds only the files produced by this click, so files from an earlier click are
+        ' not printed again.
+        tempFilePaths.Clear()
+
+        ' The template path is fixed. If the file is missing, Open throws on every row and the
+        ' catch shows one error message per row.
+        Dim sktlwordpath As String = "C:\Waduh\SKTL\SKTLWord.docx"
+
+        Dim wdApp As Word.Application
+        wdApp = New Word.Application()
+
+        ' Declared once, outside both branches, so the Finally blocks can reach whichever document
+        ' was last opened.
+        Dim wdDoc As Word.Document = Nothing
+            If CheckSemuaSKTL.Checked Then
+                Dim jumlahBaris As Integer = JumlahBarisExcel()
+
+                ' Numbering starts at 2, so row 1 is never printed. If JumlahBarisExcel returns
+                ' less than 2, nothing is filled and the print dialog prints nothing.
+                For nomorUrut = 2 To jumlahBaris
+                    ' The replacements below read from the form controls, so this row must be
+                    ' loaded into them before the template is filled.
+                    BacaDataBaris(nomorUrut)
+
+                    ' GetTempFileName creates an empty file and returns its path, and appending
+                    ' ".docx" gives a second, different path that SaveAs2 then writes to.
+                    Dim tempFilePath As String = System.IO.Path.GetTempFileName() & ".docx"
+                    Try
+                        ' The template is reopened read-only for every row, so each copy starts
+                        ' with all placeholders intact and the template file itself is never
+                        ' overwritten.
+                        wdDoc = wdApp.Documents.Open(sktlwordpath, ReadOnly:=True)
+
+                        Dim rng As Word.Range = wdDoc.Content
+                        Dim trep As Boolean
+
+                        ' Execute returns False when the placeholder is not found, including a
+                        ' template that lacks it, so each missing placeholder shows its own
+                        ' message, and in the all-rows loop once per row.
+                        trep = rng.Find.Execute(Replace:=Word.WdReplace.wdReplaceAll,
+                       FindText:="{{SKTLNOMOR}}", ReplaceWith:=NoSuratSKTL.Text)
+                        If Not trep Then
+                            MessageBox.Show("Penggantian teks SKTLNOMOR tidak berhasil.")
+                        End If
+
+                        trep = rng.Find.Execute(Replace:=Word.WdReplace.wdReplaceAll,
+                           FindText:="{{BULANSKTL}}", ReplaceWith:=BulanSKTL.SelectedItem)
+                        If Not trep Then
+                            MessageBox.Show("Penggantian teks BULANSKTL tidak berhasil.")
+                        End If
+
+                        trep = rng.Find.Execute(Replace:=Word.WdReplace.wdReplaceAll,
+                   FindText:="{{NAMAMHSSKTL}}", ReplaceWith:=NamaSKTL.Text)
+                        If Not trep Then
+                            MessageBox.Show("Penggantian teks NAMAMHSSKTL tidak berhasil.")
+                        End If
+
+                        trep = rng.Find.Execute(Replace:=Word.WdReplace.wdReplaceAll,
+                  FindText:="{{TTLSKTL}}", ReplaceWith:=TTLSKTL.Text)
+                        If Not trep Then
+                            MessageBox.Show("Penggantian teks TTLSKTL tidak berhasil.")
+                        End If
+
+                        trep = rng.Find.Execute(Replace:=Word.WdReplace.wdReplaceAll,
+              FindText:="{{NPMSKTL}}", ReplaceWith:=NPMSKTL.Text)
+                        If Not trep Then
+                            MessageBox.Show("Penggantian teks NPMSKTL tidak berhasil.")
+                        End If
+
+                        'TEMPLATE PRODI
+                        trep = rng.Find.Execute(Replace:=Word.WdReplace.wdReplaceAll,
+               FindText:="{{PRODISKTL}}", ReplaceWith:=ComboSKTLPRODI.SelectedItem)
+                        If Not trep Then
+                            MessageBox.Show("Penggantian teks PRODISKTL tidak berhasil.")
+                        End If
+
+                        'TEMPLATE AKre
+                        trep = rng.Find.Execute(Replace:=Word.WdReplace.wdReplaceAll,
+         FindText:="{{AKRESKTL}}", ReplaceWith:=TextAKreSTKL.Text)
+                        If Not trep Then
+                            MessageBox.Show("Penggantian teks AKRESKTL tidak berhasil.")
+                        End If
+
+                        'TEMPLATE ALAMAT
+                        trep = rng.Find.Execute(Replace:=Word.WdReplace.wdReplaceAll,
+FindText:="{{ALAMATSKTL}}", ReplaceWith:=ALAMATSKTL.Text)
+                        If Not trep Then
+                            MessageBox.Show("Penggantian teks ALAMATSKTL tidak berhasil.")
+                        End If
+
+                        'TEMPLATE TANGGALSidang
+                        trep = rng.Find.Execute(Replace:=Word.WdReplace.wdReplaceAll,
+        FindText:="{{TANGGALSIDANG}}", ReplaceWith:=TanggalSidangSKTL.Text)
+                        If Not trep Then
+                            MessageBox.Show("Penggantian teks TANGGALSIDANG tidak berhasil.")
+                        End If
+
+                        'TEMPLATE TANGGALSurat
+                        trep = rng.Find.Execute(Replace:=Word.WdReplace.wdReplaceAll,
+FindText:="{{TANGGALSURAT}}", ReplaceWith:=TanggalSuratSKTL.Text)
+                        If Not trep Then
+                            MessageBox.Show("Penggantian teks TANGGALSURAT tidak berhasil.")
+                        End If
+
+                        wdDoc.SaveAs2(tempFilePath)
+                        ' A path is recorded only after SaveAs2 succeeds, so a row that throws is
+                        ' left out of the print run.
+                        tempFilePaths.Add(tempFilePath)
+
+                    Catch ex As Exception
+                        MessageBox.Show("Terjadi kesalahan: " & ex.Message)
+                    Finally
+                        If wdDoc IsNot Nothing Then
+                            ' This releases the interop reference after each row; wdDoc is
+                            ' reopened on the next iteration.
+                            Marshal.ReleaseComObject(wdDoc)
+                        End If
+                    End Try
+
+                Next
+
+                ' One dialog is shown after all rows are saved, and its printer settings are
+                ' reused for every file. For example, 10 data rows give 10 temp files but only one
+                ' dialog.
+                Dim dialogCetak As New PrintDialog()
+                If dialogCetak.ShowDialog() = DialogResult.OK Then
+                    ' Loop through each temp file and print it
+                    For Each tempFilePath As String In tempFilePaths
+                        CetakDokumen(tempFilePath, dialogCetak.PrinterSettings)
+                    Next
+                End If
+            Else
+                ' Jika checkbox tidak dicentang, cetak hanya data yang dipilih oleh pengguna
+                If Integer.TryParse(UrutNomor.Text, nomorUrut) AndAlso nomorUrut > 0 Then
+                    'Untuk Mengambil data lalu dimasukkan ke dalam textbox atau dll
+                    BacaDataBaris(nomorUrut)
+
+                    Dim tempFilePath As String = System.IO.Path.GetTempFileName() & ".docx"
+                    Try
+                        wdDoc = wdApp.Documents.Open(sktlwordpath, ReadOnly:=True)
+
+                        Dim rng As Word.Range = wdDoc.Content
+                        Dim trep As Boolean
+
+                        trep = rng.Find.Execute(Replace:=Word.WdReplace.wdReplaceAll,
+                       FindText:="{{SKTLNOMOR}}", ReplaceWith:=NoSuratSKTL.Text)
+                        If Not trep Then
+                            MessageBox.Show("Penggantian teks SKTLNOMOR tidak berhasil.")
+                        End If
+
+                        trep = rng.Find.Execute(Replace:=Word.WdReplace.wdReplaceAll,
+                           FindText:="{{BULANSKTL}}", ReplaceWith:=BulanSKTL.SelectedItem)
+                        If Not trep Then
+                            MessageBox.Show("Penggantian teks BULANSKTL tidak berhasil.")
+                        End If
+
+                        trep = rng.Find.Execute(Replace:=Word.WdReplace.wdReplaceAll,
+                   FindText:="{{NAMAMHSSKTL}}", ReplaceWith:=NamaSKTL.Text)
+                        If Not trep Then
+                            MessageBox.Show("Penggantian teks NAMAMHSSKTL tidak berhasil.")
+                        End If
+
+                        trep = rng.Find.Execute(Replace:=Word.WdReplace.wdReplaceAll,
+                  FindText:="{{TTLSKTL}}", ReplaceWith:=TTLSKTL.Text)
+                        If Not trep Then
+                            MessageBox.Show("Penggantian teks TTLSKTL tidak berhasil.")
+                        End If
+
+                        trep = rng.Find.Execute(Replace:=Word.WdReplace.wdReplaceAll,
+              FindText:="{{NPMSKTL}}", ReplaceWith:=NPMSKTL.Text)
+                        If Not trep Then
+                            MessageBox.Show("Penggantian teks NPMSKTL tidak berhasil.")
+                        End If
+
+                        'TEMPLATE PRODI
+                        trep = rng.Find.Execute(Replace:=Word.WdReplace.wdReplaceAll,
+               FindText:="{{PRODISKTL}}", ReplaceWith:=ComboSKTLPRODI.SelectedItem)
+                        If Not trep Then
+                            MessageBox.Show("Penggantian teks PRODISKTL tidak berhasil.")
+                        End If
+
+                        'TEMPLATE AKre
+                        trep = rng.Find.Execute(Replace:=Word.WdReplace.wdReplaceAll,
+         FindText:="{{AKRESKTL}}", ReplaceWith:=TextAKreSTKL.Text)
+                        If Not trep Then
+                            MessageBox.Show("Penggantian teks AKRESKTL tidak berhasil.")
+                        End If
+
+                        'TEMPLATE ALAMAT
+                        trep = rng.Find.Execute(Replace:=Word.WdReplace.wdReplaceAll,
+FindText:="{{ALAMATSKTL}}", ReplaceWith:=ALAMATSKTL.Text)
+                        If Not trep Then
+                            MessageBox.Show("Penggantian teks ALAMATSKTL tidak berhasil.")
+                        End If
+
+                        'TEMPLATE TANGGALSidang
+                        trep = rng.Find.Execute(Replace:=Word.WdReplace.wdReplaceAll,
+        FindText:="{{TANGGALSIDANG}}", ReplaceWith:=TanggalSidangSKTL.Text)
+                        If Not trep Then
+                            MessageBox.Show("Penggantian teks TANGGALSIDANG tidak berhasil.")
+                        End If
+
+                        'TEMPLATE TANGGALSurat
+                        trep = rng.Find.Execute(Replace:=Word.WdReplace.wdReplaceAll,
+FindText:="{{TANGGALSURAT}}", ReplaceWith:=TanggalSuratSKTL.Text)
+                        If Not trep Then
+                            MessageBox.Show("Penggantian teks TANGGALSURAT tidak berhasil.")
+                        End If
+
+                        ' Here the format is given explicitly, whereas the all-rows branch relies
+                        ' on SaveAs2's default.
+                        wdDoc.SaveAs2(tempFilePath, Word.WdSaveFormat.wdFormatDocumentDefault)
+
+                        Dim dialogCetak As New PrintDialog()
+                        ' Printing happens inside the Try, so a printing error is reported by the
+                        ' same catch as a filling error.
+                        If dialogCetak.ShowDialog() = DialogResult.OK Then
+                            CetakDokumen(tempFilePath, dialogCetak.PrinterSettings)
+                        End If
+                    Catch ex As Exception
+                        MessageBox.Show("Terjadi kesalahan: " & ex.Message)
+                    Finally
+                        'Release COM object
+                        If wdDoc IsNot Nothing Then
+                            Marshal.ReleaseComObject(wdDoc)
+                        End If
+                    End Try
+                    ' Unlike the all-rows branch, this adds the path after the Try block, so it is
+                    ' recorded even when filling, saving or printing failed, or the print dialog
+                    ' was cancelled.
+                    tempFilePaths.Add(tempFilePath)
+                End If
+            End If
+
+    End Sub
+End Class
