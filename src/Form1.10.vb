@@ -126,6 +126,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub LogVerval_Click(sender As Object, e As EventArgs) Handles LogVerval.Click
+        Dim judul As String = NomorSuratVerval.Text & " - " & NamaVerval.Text
         If logData2.Any(Function(entry) entry.judul2 = judul) Then
             MessageBox.Show("Nama LOG sudah ada dalam koleksi.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         ElseIf String.IsNullOrEmpty(NomorSuratVerval.Text.Trim()) Then

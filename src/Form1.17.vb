@@ -395,8 +395,11 @@ Partial Public Class Form1
 
 
 #Region "Update App"
+    ' The update server; the environment setting EHEHE_UPDATE_SERVER points it elsewhere.
+    Private ReadOnly updateServer As String = If(Environment.GetEnvironmentVariable("EHEHE_UPDATE_SERVER"), "https://raw.githubusercontent.com/sample-user/sample-repo/main/")
+
     Private Sub TampilkanLogUpdate()
-        Dim logUrl As String = "https://raw.githubusercontent.com/sample-user/sample-repo/main/LogUpdate.txt"
+        Dim logUrl As String = updateServer & "LogUpdate.txt"
         ' This setting is process-wide and also affects every later web request.
         ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12
 
@@ -426,7 +429,7 @@ Partial Public Class Form1
             ' Izinkan TLS 1.2 supaya bisa konek ke GitHub
             ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12
 
-            Dim versiRemote As String = New WebClient().DownloadString("https://raw.githubusercontent.com/sample-user/sample-repo/main/version.txt").Trim()
+            Dim versiRemote As String = New WebClient().DownloadString(updateServer & "version.txt").Trim()
             ' This string must be changed with every release. The comparison is exact string
             ' equality after Trim, so any difference, including an older remote version, is
             ' reported as an update.
@@ -509,6 +512,28 @@ Partial Public Class Form1
         Public Property alasan As String
         Public Property dataawal As String
         Public Property nomorijazah As String
+    End Class
+
+    Private Class LogEntry2
+        Public Property judul2 As String
+        Public Property nomorsuratverval As String
+        Public Property namavervalnih As String
+        Public Property tanggalverval As String
+        Public Property bulanromawiverval As String
+        Public Property npmvervalnih As String
+        Public Property prodivervalnih As String
+        Public Property nomorijazahnih As String
+        Public Property nomorijazahnih2 As String
+        Public Property ipk1 As String
+        Public Property ipk2 As String
+        Public Property periode1 As String
+        Public Property periode2 As String
+        Public Property updatepada As String
+        Public Property tanggallulus As String
+        Public Property hasilUpdate_Data As String
+        Public Property semula_Global As String
+        Public Property sebenarnya_Global As String
+        Public Property detailkeluar As String
     End Class
 
 End Class
