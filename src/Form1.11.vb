@@ -135,6 +135,7 @@ Partial Public Class Form1
             ' The log entry is added and written to file before the save dialog, so it is kept
             ' even when the user cancels the dialog.
             logData2.Add(logBaru)
+            ListBox1.Items.Add(logBaru.judul2)
 
             ' A path without a drive letter resolves against the root of the current drive.
             Dim filePath2 As String = "\Waduh\LogDataVerval.txt"
@@ -176,7 +177,7 @@ Partial Public Class Form1
 
             ' Memperbarui File
             Dim filePath2 As String = "\Waduh\LogDataVerval.txt"
-            SaveLogToFile(filePath2)
+            SaveLogToFile2(filePath2)
 
             MessageBox.Show("Data LOG berhasil dihapus.", "Sukses", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else

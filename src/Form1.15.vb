@@ -117,6 +117,7 @@ Partial Public Class Form1
         End If
 
         ' Memproses dokumen dalam rentang baris yang ditentukan
+        wordApp = New Word.Application()
 
         For nomorUrut = startRow To endRow
             BacaDataBaris(nomorUrut) ' Baca data dari baris tertentu

@@ -452,19 +452,19 @@ Partial Public Class Form1
     Private Sub ComboBoxUpdatePada2_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBoxUpdatePada2.SelectedIndexChanged
         UpdateRichTextBox2()
         UpdateRichTextBoxKeluar()
-        PeriksaUpdate(Update2, ComboBoxUpdatePada2, 0, semula, sebenarnya)
+        PeriksaUpdate(Update2, ComboBoxUpdatePada2, 1, semula, sebenarnya)
     End Sub
 
     Private Sub ComboBoxUpdatePada3_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBoxUpdatePada3.SelectedIndexChanged
         UpdateRichTextBox2()
         UpdateRichTextBoxKeluar()
-        PeriksaUpdate(Update3, ComboBoxUpdatePada3, 0, semula, sebenarnya)
+        PeriksaUpdate(Update3, ComboBoxUpdatePada3, 2, semula, sebenarnya)
     End Sub
 
     Private Sub ComboBoxUpdatePada4_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBoxUpdatePada4.SelectedIndexChanged
         UpdateRichTextBox2()
         UpdateRichTextBoxKeluar()
-        PeriksaUpdate(Update4, ComboBoxUpdatePada4, 0, semula, sebenarnya)
+        PeriksaUpdate(Update4, ComboBoxUpdatePada4, 3, semula, sebenarnya)
     End Sub
 
     Private Sub Update1_CheckedChanged(sender As Object, e As EventArgs) Handles Update1.CheckedChanged
@@ -486,7 +486,7 @@ Partial Public Class Form1
         ComboBoxUpdatePada4.Enabled = Update4.Checked
         UpdateRichTextBox2()
         UpdateRichTextBoxKeluar()
-        PeriksaUpdate(Update4, ComboBoxUpdatePada4, 0, semula, sebenarnya)
+        PeriksaUpdate(Update4, ComboBoxUpdatePada4, 3, semula, sebenarnya)
     End Sub
     ''' <summary>
     ''' Any rewrite of RichTextBox1 also rebuilds RichTextBox2, so both boxes refresh together.

@@ -107,8 +107,6 @@ Partial Public Class Form1
             Marshal.ReleaseComObject(wordApp)
 
         End Try
-        xlWorkBook.Close()
-        xlApp.Quit()
     End Sub
 
 End Class

@@ -187,6 +187,7 @@ Partial Public Class Form1
             newLogEntry.Data7 = gender1
             newLogEntry.Data8 = gender2
             logData.Add(newLogEntry)
+            ListLog.Items.Add(newLogEntry.Judul)
             ' Menyimpan log data ke dalam file
             Dim filePath As String = "\Waduh\LogData.txt"
             ' A path starting with a backslash resolves against the root of the current drive, not

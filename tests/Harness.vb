@@ -85,6 +85,8 @@ Public Class Harness
             If kind = "MessageBoxForm" Then
                 Messages.Add(CStr(Field(f, "msgbox_text")))
                 DirectCast(Field(f, "buttons"), Button())(MessageButton).PerformClick()
+            ElseIf kind = "DialogForm" AndAlso TypeOf Field(f, "owner") Is PrintDialog Then
+                DirectCast(Field(Field(f, "owner"), "accept_button"), Button).PerformClick()
             ElseIf kind = "DialogForm" AndAlso TypeOf Field(f, "owner") Is FileDialog Then
                 Dim dialog = Field(f, "owner")
                 If FileAnswers.Count = 0 Then
@@ -109,6 +111,11 @@ Public Class Harness
 
     ''' <summary>Clicks a control as a user does (labels have no PerformClick).</summary>
     Public Sub Click(c As Control)
+        Dim page = c.Parent
+        While page IsNot Nothing AndAlso Not TypeOf page Is TabPage
+            page = page.Parent
+        End While
+        If page IsNot Nothing Then DirectCast(page.Parent, TabControl).SelectedTab = DirectCast(page, TabPage)
         If TypeOf c Is Button Then
             DirectCast(c, Button).PerformClick()
         Else
