@@ -26,78 +26,7 @@ Partial Public Class Form1
             Doc = document
 
 
-            ' simpan direktori
-            Dim RangeCeka As Word.Range = Doc.Content
-
-            ' Ganti Kata Menggunakan Datepicker
-            RangeCeka.Find.Execute(FindText:="{{nomorverval}}", ReplaceWith:=NomorSuratVerval.Text, Replace:=Word.WdReplace.wdReplaceAll)
-
-            RangeCeka.Find.Execute(FindText:="{{namaverval}}", ReplaceWith:=NamaVerval.Text, Replace:=Word.WdReplace.wdReplaceAll)
-
-            RangeCeka.Find.Execute(FindText:="{{npmverval}}", ReplaceWith:=NPMVerval.Text, Replace:=Word.WdReplace.wdReplaceAll)
-
-
-            RangeCeka.Find.Execute(FindText:="{{tanggalsurat}}", ReplaceWith:=simpantanggalverval.Text, Replace:=Word.WdReplace.wdReplaceAll)
-            RangeCeka.Find.Execute(FindText:="{{bulanverval}}", ReplaceWith:=ComboBoxROmawi.SelectedItem, Replace:=Word.WdReplace.wdReplaceAll)
-            RangeCeka.Find.Execute(FindText:="{{prodiverval}}", ReplaceWith:=ProdiVerval.Text, Replace:=Word.WdReplace.wdReplaceAll)
-            RangeCeka.Find.Execute(FindText:="{{nomorijazah}}", ReplaceWith:=NomorIjazah.Text, Replace:=Word.WdReplace.wdReplaceAll)
-            RangeCeka.Find.Execute(FindText:="{{tanggalkeluar}}", ReplaceWith:=tglkeluarijazah.Text, Replace:=Word.WdReplace.wdReplaceAll)
-            RangeCeka.Find.Execute(FindText:="{{updatepada}}", ReplaceWith:=hasilUpdateData, Replace:=Word.WdReplace.wdReplaceAll)
-            ' Gabungkan kedua array menjadi string dengan dua baris
-            Dim Textsemula As String = String.Join(vbVerticalTab, Nomori(semula))
-            Dim Textsebenarnya As String = String.Join(vbVerticalTab, Nomori(sebenarnya))
-
-            RangeCeka.Find.Execute(FindText:="{{s_semula}}", ReplaceWith:=Textsemula, Replace:=Word.WdReplace.wdReplaceAll)
-            RangeCeka.Find.Execute(FindText:="{{s_sebenarnya}}", ReplaceWith:=Textsebenarnya, Replace:=Word.WdReplace.wdReplaceAll)
-
-            ' Each checkbox placeholder becomes a ticked or empty box depending on the matching
-            ' CheckBox.
-            Dim tandaAntarStatus As String = If(cbAntarStatus.Checked, "☑", "☐")
-            With RangeCeka.Find
-                .ClearFormatting()
-                .Text = "{{as}}"
-                .Replacement.ClearFormatting()
-                .Replacement.Text = tandaAntarStatus
-                .Execute(Replace:=Word.WdReplace.wdReplaceAll)
-
-            End With
-
-            ' Find.Execute on a range moves the range onto each match and continues from there, so
-            ' this loop sets every copy of this mark in the whole document to size 12, including
-            ' marks that came from other placeholders.
-            Dim antarStatusRange As Word.Range = Doc.Content.Duplicate
-            Do While antarStatusRange.Find.Execute(FindText:=tandaAntarStatus)
-                antarStatusRange.Font.Size = 12
-            Loop
-
-            Dim tandaAktifKembali As String = If(cbAktifKembali.Checked, "☑", "☐")
-            With RangeCeka.Find
-                .ClearFormatting()
-                .Text = "{{ak}}"
-                .Replacement.ClearFormatting()
-                .Replacement.Text = tandaAktifKembali
-                .Execute(Replace:=Word.WdReplace.wdReplaceAll)
-            End With
-
-            Dim aktifKembaliRange As Word.Range = Doc.Content.Duplicate
-            Do While aktifKembaliRange.Find.Execute(FindText:=tandaAktifKembali)
-                aktifKembaliRange.Font.Size = 12
-            Loop
-
-            Dim tandaStatusKeluar As String = If(cbStatusKeluar.Checked, "☑", "☐")
-            With RangeCeka.Find
-                .ClearFormatting()
-                .Text = "{{sk}}"
-                .Replacement.ClearFormatting()
-                .Replacement.Text = tandaStatusKeluar
-                .Execute(Replace:=Word.WdReplace.wdReplaceAll)
-
-            End With
-
-            Dim statusKeluarRange As Word.Range = Doc.Content.Duplicate
-            Do While statusKeluarRange.Find.Execute(FindText:=tandaStatusKeluar)
-                statusKeluarRange.Font.Size = 12
-            Loop
+            IsiSuratVerval(Doc)
 
             ' Simpan dokumen sebagai file Word baru
             Doc.SaveAs2(TempPath)
@@ -163,6 +92,176 @@ Partial Public Class Form1
             Marshal.ReleaseComObject(wordApplication)
 
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' Fills the Verval letter's placeholders and its three status marks (size 12) from the form.
+    ''' </summary>
+    Private Sub IsiSuratVerval(Doc As Word.Document)
+        ' simpan direktori
+        Dim RangeCeka As Word.Range = Doc.Content
+
+        ' Ganti Kata Menggunakan Datepicker
+        RangeCeka.Find.Execute(FindText:="{{nomorverval}}", ReplaceWith:=NomorSuratVerval.Text, Replace:=Word.WdReplace.wdReplaceAll)
+
+        RangeCeka.Find.Execute(FindText:="{{namaverval}}", ReplaceWith:=NamaVerval.Text, Replace:=Word.WdReplace.wdReplaceAll)
+
+        RangeCeka.Find.Execute(FindText:="{{npmverval}}", ReplaceWith:=NPMVerval.Text, Replace:=Word.WdReplace.wdReplaceAll)
+
+
+        RangeCeka.Find.Execute(FindText:="{{tanggalsurat}}", ReplaceWith:=simpantanggalverval.Text, Replace:=Word.WdReplace.wdReplaceAll)
+        RangeCeka.Find.Execute(FindText:="{{bulanverval}}", ReplaceWith:=ComboBoxROmawi.SelectedItem, Replace:=Word.WdReplace.wdReplaceAll)
+        RangeCeka.Find.Execute(FindText:="{{prodiverval}}", ReplaceWith:=ProdiVerval.Text, Replace:=Word.WdReplace.wdReplaceAll)
+        RangeCeka.Find.Execute(FindText:="{{nomorijazah}}", ReplaceWith:=NomorIjazah.Text, Replace:=Word.WdReplace.wdReplaceAll)
+        RangeCeka.Find.Execute(FindText:="{{tanggalkeluar}}", ReplaceWith:=tglkeluarijazah.Text, Replace:=Word.WdReplace.wdReplaceAll)
+        RangeCeka.Find.Execute(FindText:="{{updatepada}}", ReplaceWith:=hasilUpdateData, Replace:=Word.WdReplace.wdReplaceAll)
+        ' Gabungkan kedua array menjadi string dengan dua baris
+        Dim Textsemula As String = String.Join(vbVerticalTab, Nomori(semula))
+        Dim Textsebenarnya As String = String.Join(vbVerticalTab, Nomori(sebenarnya))
+
+        RangeCeka.Find.Execute(FindText:="{{s_semula}}", ReplaceWith:=Textsemula, Replace:=Word.WdReplace.wdReplaceAll)
+        RangeCeka.Find.Execute(FindText:="{{s_sebenarnya}}", ReplaceWith:=Textsebenarnya, Replace:=Word.WdReplace.wdReplaceAll)
+
+        ' Each checkbox placeholder becomes a ticked or empty box depending on the matching
+        ' CheckBox.
+        Dim tandaAntarStatus As String = If(cbAntarStatus.Checked, "☑", "☐")
+        With RangeCeka.Find
+            .ClearFormatting()
+            .Text = "{{as}}"
+            .Replacement.ClearFormatting()
+            .Replacement.Text = tandaAntarStatus
+            .Execute(Replace:=Word.WdReplace.wdReplaceAll)
+
+        End With
+
+        ' Find.Execute on a range moves the range onto each match and continues from there, so
+        ' this loop sets every copy of this mark in the whole document to size 12, including
+        ' marks that came from other placeholders.
+        Dim antarStatusRange As Word.Range = Doc.Content.Duplicate
+        Do While antarStatusRange.Find.Execute(FindText:=tandaAntarStatus)
+            antarStatusRange.Font.Size = 12
+        Loop
+
+        Dim tandaAktifKembali As String = If(cbAktifKembali.Checked, "☑", "☐")
+        With RangeCeka.Find
+            .ClearFormatting()
+            .Text = "{{ak}}"
+            .Replacement.ClearFormatting()
+            .Replacement.Text = tandaAktifKembali
+            .Execute(Replace:=Word.WdReplace.wdReplaceAll)
+        End With
+
+        Dim aktifKembaliRange As Word.Range = Doc.Content.Duplicate
+        Do While aktifKembaliRange.Find.Execute(FindText:=tandaAktifKembali)
+            aktifKembaliRange.Font.Size = 12
+        Loop
+
+        Dim tandaStatusKeluar As String = If(cbStatusKeluar.Checked, "☑", "☐")
+        With RangeCeka.Find
+            .ClearFormatting()
+            .Text = "{{sk}}"
+            .Replacement.ClearFormatting()
+            .Replacement.Text = tandaStatusKeluar
+            .Execute(Replace:=Word.WdReplace.wdReplaceAll)
+
+        End With
+
+        Dim statusKeluarRange As Word.Range = Doc.Content.Duplicate
+        Do While statusKeluarRange.Find.Execute(FindText:=tandaStatusKeluar)
+            statusKeluarRange.Font.Size = 12
+        Loop
+    End Sub
+
+    Private Sub Hasilpdfverval_Click(sender As Object, e As EventArgs) Handles Hasilpdfverval.Click
+        Dim wordApp As New Word.Application()
+        Dim wordDoc As Word.Document = Nothing
+        Dim pdfFilePath As String = System.IO.Path.GetTempFileName() & ".pdf"
+
+        Try
+            wordDoc = wordApp.Documents.Open("C:\Waduh\PDM\Verval.docx", ReadOnly:=True)
+            IsiSuratVerval(wordDoc)
+            wordDoc.SaveAs2(pdfFilePath, Word.WdSaveFormat.wdFormatDocumentDefault)
+            ConvertWordToPDF(pdfFilePath, pdfFilePath & ".pdf")
+            wordDoc.Close()
+            wordApp.Quit()
+
+            If form2Instance IsNot Nothing AndAlso Not form2Instance.IsDisposed Then
+                form2Instance.Close()
+            End If
+            form2Instance = New Form2(pdfFilePath & ".pdf")
+            form2Instance.Show()
+        Catch ex As Exception
+            MessageBox.Show("Terjadi kesalahan: " & ex.Message)
+        Finally
+            If wordDoc IsNot Nothing Then
+                Marshal.ReleaseComObject(wordDoc)
+            End If
+            Marshal.ReleaseComObject(wordApp)
+        End Try
+    End Sub
+
+    Private Sub ClearVerval_Click(sender As Object, e As EventArgs) Handles ClearVerval.Click
+        NomorSuratVerval.Clear()
+        NamaVerval.Clear()
+        NPMVerval.Clear()
+        ProdiVerval.Text = ""
+        Sama1.Checked = False
+        Sama2.Checked = False
+        Sama3.Checked = False
+        NomorIjazah.Clear()
+        NomorIjazah2.Clear()
+        IPK1.Clear()
+        IPK2.Clear()
+        PeriodeKeluar1.Clear()
+        PeriodeKeluar2.Clear()
+        SetPeriodeHint()
+        Update1.Checked = False
+        cbAntarStatus.Checked = False
+        cbAktifKembali.Checked = False
+        cbStatusKeluar.Checked = False
+        ComboBoxROmawi.SelectedItem = BulanKeRomawi(DateTime.Now.Month)
+        DateTimePicker2.Value = DateTime.Now
+        DateTimeTglKeluarIjazah.Value = DateTime.Now
+    End Sub
+
+    Private Sub NPMVerval_TextChanged(sender As Object, e As EventArgs) Handles NPMVerval.TextChanged
+        ' As for npm1 and npm2: the 3rd and 4th digits name the programme; a 4th digit 4 takes it
+        ' from the diploma number.
+        If NPMVerval.Text.Length < 4 Then
+            ProdiVerval.Text = ""
+        ElseIf NPMVerval.Text(3) = "4"c Then
+            Dim ijazahText As String = NomorIjazah.Text.Trim.ToUpper()
+            ProdiVerval.Text = If(ijazahText.Contains("PBSID"), "Pendidikan Bahasa, Sastra Indonesia dan Daerah",
+                                  If(ijazahText.Contains("PBSI"), "Pendidikan Bahasa dan Sastra Indonesia", "Prodi Tidak Diketahui"))
+        Else
+            Select Case NPMVerval.Text.Substring(2, 2)
+                Case "01"
+                    ProdiVerval.Text = "Bimbingan dan Konseling"
+                Case "02"
+                    ProdiVerval.Text = "Administrasi Pendidikan"
+                Case "03"
+                    ProdiVerval.Text = "Pendidikan Bahasa Inggris"
+                Case "04"
+                    ProdiVerval.Text = "Pendidikan Bahasa dan Sastra Indonesia"
+                Case "05"
+                    ProdiVerval.Text = "Pendidikan Matematika"
+                Case "06"
+                    ProdiVerval.Text = "Pendidikan Pancasila dan Kewarganegaraan"
+                Case "07"
+                    ProdiVerval.Text = "Pendidikan Bahasa, Sastra Indonesia dan Daerah"
+                Case Else
+                    ProdiVerval.Text = "Prodi Tidak Diketahui"
+            End Select
+        End If
+    End Sub
+
+    Private Sub ProdiVerval_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ProdiVerval.SelectedIndexChanged
+    End Sub
+
+    Private Sub ComboBox1_TextChanged(sender As Object, e As EventArgs) Handles ComboBox1.TextChanged
+    End Sub
+
+    Private Sub simpantanggal_Click(sender As Object, e As EventArgs) Handles simpantanggal.Click
     End Sub
 
     Private Sub Hapusverval_Click(sender As Object, e As EventArgs) Handles Hapusverval.Click

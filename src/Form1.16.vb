@@ -449,6 +449,12 @@ Partial Public Class Form1
         PeriksaUpdate(Update1, ComboBoxUpdatePada, 0, semula, sebenarnya)
     End Sub
 
+    Private Sub ComboBoxUpdatePada_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBoxUpdatePada.SelectedIndexChanged
+        UpdateRichTextBox2()
+        UpdateRichTextBoxKeluar()
+        PeriksaUpdate(Update1, ComboBoxUpdatePada, 0, semula, sebenarnya)
+    End Sub
+
     Private Sub ComboBoxUpdatePada2_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBoxUpdatePada2.SelectedIndexChanged
         UpdateRichTextBox2()
         UpdateRichTextBoxKeluar()

@@ -22,9 +22,9 @@ Partial Public Class Form1
             IPK2.Text = selectedEntry2.ipk2
             PeriodeKeluar1.Text = selectedEntry2.periode1
             PeriodeKeluar2.Text = selectedEntry2.periode2
-            DateTimePicker2.Text = selectedEntry2.tanggalverval
+            DateTimePicker2.Value = DateTime.Parse(selectedEntry2.tanggalverval)
             ComboBoxROmawi.SelectedItem = selectedEntry2.bulanromawiverval
-            DateTimeTglKeluarIjazah.Text = selectedEntry2.tanggallulus
+            DateTimeTglKeluarIjazah.Value = DateTime.Parse(selectedEntry2.tanggallulus)
             ComboBoxUpdatePada.Text = selectedEntry2.updatepada
 
             statusKeluar = selectedEntry2.detailkeluar
@@ -204,6 +204,7 @@ Partial Public Class Form1
         ComboBoxProdi2.Items.Add("Pendidikan Bahasa, Sastra Indonesia dan Daerah")
         ComboBoxProdi2.Items.Add("Pendidikan Matematika")
         ComboBoxProdi2.Items.Add("Pendidikan Pancasila dan Kewarganegaraan")
+        ProdiVerval.Items.AddRange(ComboBoxProdi1.Items.Cast(Of Object)().ToArray())
 
         ' A path that starts with a backslash resolves against the root of the current drive, not
         ' necessarily drive C.
@@ -461,7 +462,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub TextBox3_KeyPress(sender As Object, e As KeyPressEventArgs) Handles npm1.KeyPress
+    Private Sub TextBox3_KeyPress(sender As Object, e As KeyPressEventArgs) Handles npm1.KeyPress, NPMVerval.KeyPress
 
         ' Memeriksa apakah inputan adalah angka
         If Not (Char.IsDigit(e.KeyChar) OrElse Char.IsControl(e.KeyChar)) Then
