@@ -20,7 +20,7 @@ Public Class Harness
 
     Shared Sub New()
         ' Nothing listens there: the update log and check fail at once unless a test serves them.
-        Environment.SetEnvironmentVariable("EHEHE_UPDATE_SERVER", "http://127.0.0.1:9/")
+        If Environment.GetEnvironmentVariable("EHEHE_UPDATE_SERVER") Is Nothing Then Environment.SetEnvironmentVariable("EHEHE_UPDATE_SERVER", "http://127.0.0.1:9/")
     End Sub
 
     Private Shared Function FindRepo() As String

@@ -1,0 +1,58 @@
+''' <summary>The SKTL tab's programme and accreditation from the Access table, and range print (jobs 16, 20).</summary>
+Public Class SktlTests
+    <Fact>
+    Public Sub NpmAndChoiceLookUpTheAccreditation()
+        Harness.Run(Sub(h)
+                        Dim f = h.Form
+                        Assert.True(h.Key(f.NPMSKTL, "x"c))
+                        f.NPMSKTL.Text = "2199123"
+                        Assert.Equal("Prodi Tidak Diketahui", f.ComboSKTLPRODI.Text)
+                        Assert.Equal("-", f.TextAKreSTKL.Text)
+                        f.NPMSKTL.Text = "2101123"
+                        Assert.Equal("Bimbingan dan Konseling", f.ComboSKTLPRODI.Text)
+                        Assert.Equal("Unggul", f.TextAKreSTKL.Text)
+                        f.NPMSKTL.Text = "2204123"
+                        Assert.Equal("Pendidikan Bahasa dan Sastra Indonesia", f.ComboSKTLPRODI.Text)
+                        Assert.Equal("A" & Environment.NewLine & "(SK BAN-PT No. 1234/SK/BAN-PT/Akred/S/2020)", f.TextAKreSTKL.Text)
+                        f.NPMSKTL.Text = "1404123"
+                        Assert.Equal("Pendidikan Bahasa, Sastra Indonesia dan Daerah", f.ComboSKTLPRODI.Text)
+                        Assert.Equal("Baik", f.TextAKreSTKL.Text)
+                        f.ComboSKTLPRODI.SelectedItem = "Administrasi Pendidikan"
+                        Assert.Equal("Baik Sekali", f.TextAKreSTKL.Text)
+                        Assert.Equal({"Hanya angka diizinkan."}, h.Messages)
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RefreshDataReopensAndReloadsAChangedTable()
+        Harness.Run(Sub(h)
+                        Dim f = h.Form
+                        f.ComboSKTLPRODI.SelectedItem = "Pendidikan Matematika"
+                        Using p = Process.Start(New ProcessStartInfo("sqlite3", "SKTL/DataAkreProdi.accdb ""UPDATE TabelAkreProdi SET Field2 = 'Baik Sekali' WHERE Field1 = 'Pendidikan Matematika'; INSERT INTO TabelAkreProdi VALUES ('Pendidikan Fisika', 'Baik')""") With {.UseShellExecute = False})
+                            p.WaitForExit()
+                        End Using
+                        h.Click(f.refreshlabel)
+                        Assert.Equal(8, f.ComboSKTLPRODI.Items.Count)
+                        Assert.Equal("Data telah diperbaharui", f.refreshlabel.Text)
+                        f.ComboSKTLPRODI.SelectedItem = "Pendidikan Matematika"
+                        Assert.Equal("Baik Sekali", f.TextAKreSTKL.Text)
+                        Assert.Empty(h.Messages)
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PrintPilihanPrintsTheRangeAndRefusesAWrongOne()
+        Dim h = Harness.Run(Sub(x)
+                                LetterTests.Upload(x, "ani", "budi", "citra")
+                                x.Form.pilihcetak.Text = "2 sampai 3"
+                                x.Click(x.Form.PrintPilihan)
+                                Assert.Equal({"Format salah contohnya 1-3"}, x.Messages)
+                                x.Form.pilihcetak.Text = "3-4"
+                                x.Click(x.Form.PrintPilihan)
+                            End Sub)
+        Dim pages = Printed(h.Folder)
+        Assert.Equal(2, pages.Length)
+        Assert.Contains("Nama: BUDI", pages(0))
+        Assert.Contains("Nama: CITRA", pages(1))
+    End Sub
+End Class
