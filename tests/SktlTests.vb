@@ -55,4 +55,13 @@ Public Class SktlTests
         Assert.Contains("Nama: BUDI", pages(0))
         Assert.Contains("Nama: CITRA", pages(1))
     End Sub
+
+    <Fact>
+    Public Sub MissingDatabaseFailsAtOpenAndTheLookupSaysSo()
+        Dim h = Harness.Run(Sub(x)
+                                Assert.Empty(x.Form.ComboSKTLPRODI.Items)
+                                x.Form.NPMSKTL.Text = "2101123"
+                            End Sub, prepare:=Sub(dir) File.Delete(Path.Combine(dir, "SKTL", "DataAkreProdi.accdb")))
+        Assert.Equal({"Data dalam database telah diubah silahkan tutup dan buka kembali aplikasi ini."}, h.Messages.Distinct())
+    End Sub
 End Class
