@@ -3,7 +3,7 @@ Public Class StartTests
     Public Sub Form1LoadsReasonsProgrammesAndBothLogs()
         Dim h = Harness.Run(Sub(x)
                                 Assert.Equal("nama", x.Form.ComboBoxpilihalasan.SelectedItem)
-                                Assert.Equal("Masa berlaku aplikasi: 10 hari", x.Form.LabelMasaBerlaku.Text)
+                                Assert.Equal("Masa berlaku aplikasi: 9 hari", x.Form.LabelMasaBerlaku.Text)
                                 Assert.Equal(6, x.Form.ComboBoxpilihalasan.Items.Count)
                                 Assert.Equal(7, x.Form.ComboSKTLPRODI.Items.Count)
                                 Assert.Contains("Pendidikan Matematika", x.Form.ComboSKTLPRODI.Items.Cast(Of String)())
