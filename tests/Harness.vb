@@ -8,6 +8,7 @@ Imports System.Threading
 ''' stubs/waduh.sh, on a UI thread, with a timer that answers every dialog and records its text.
 ''' </summary>
 Public Class Harness
+    Public Shared ReadOnly Bin As String = Path.GetDirectoryName(GetType(Harness).Assembly.Location)
     Public Shared ReadOnly Repo As String = FindRepo()
     Public ReadOnly Messages As New List(Of String)
     ''' <summary>Paths typed into the next file dialogs; with none left the dialog is cancelled.</summary>
@@ -24,7 +25,7 @@ Public Class Harness
     End Sub
 
     Private Shared Function FindRepo() As String
-        Dim d = AppDomain.CurrentDomain.BaseDirectory
+        Dim d = Bin
         While Not Directory.Exists(Path.Combine(d, "Waduh"))
             d = Path.GetDirectoryName(d.TrimEnd(Path.DirectorySeparatorChar))
         End While
@@ -33,7 +34,7 @@ Public Class Harness
 
     Public Shared Function NewFolder() As String
         Dim dir = Path.Combine(Path.GetTempPath(), "ehehe-" & Guid.NewGuid().ToString("N"))
-        Dim updater = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "updater.exe")
+        Dim updater = Path.Combine(Bin, "updater.exe")
         Using p = Process.Start(New ProcessStartInfo("bash", $"""{Path.Combine(Repo, "stubs", "waduh.sh")}"" ""{dir}"" ""{updater}""") With {.UseShellExecute = False})
             p.WaitForExit()
         End Using

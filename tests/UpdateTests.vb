@@ -57,7 +57,7 @@ Public Class UpdateTests
         Dim folder = Harness.NewFolder()
         Dim server = Serve("2.4")
         Try
-            Dim info As New ProcessStartInfo("mono", $"""{Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Ehehe.Tests.exe")}"" ""{folder}"" {server.Prefixes.First()}") With {.UseShellExecute = False}
+            Dim info As New ProcessStartInfo("mono", $"""{Path.Combine(Harness.Bin, "Ehehe.Tests.exe")}"" ""{folder}"" {server.Prefixes.First()}") With {.UseShellExecute = False}
             Using child = Process.Start(info)
                 Assert.True(child.WaitForExit(60000))
                 Assert.Equal(0, child.ExitCode)
