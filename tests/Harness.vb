@@ -60,11 +60,12 @@ Public Class Harness
                                 Catch ex As Exception
                                     failure = ex
                                 Finally
-                                    h.ticker?.Stop()
+                                    h.ticker?.Dispose()
                                     If h.Form IsNot Nothing AndAlso Not h.Form.IsDisposed Then h.Form.Dispose()
                                     For Each f In Application.OpenForms.Cast(Of Form)().ToList()
                                         f.Dispose()
                                     Next
+                                    Application.ExitThread()
                                 End Try
                             End Sub)
         t.SetApartmentState(ApartmentState.STA)
