@@ -13,8 +13,6 @@ Public Class Harness
     Public ReadOnly Messages As New List(Of String)
     ''' <summary>Paths typed into the next file dialogs; with none left the dialog is cancelled.</summary>
     Public ReadOnly FileAnswers As New Queue(Of String)
-    ''' <summary>Index of the button that answers the next message boxes (0: OK or Yes).</summary>
-    Public MessageButton As Integer = 0
     Public Folder As String
     Public Form As Ehehe.Form1
     Private ticker As Windows.Forms.Timer
@@ -86,7 +84,7 @@ Public Class Harness
             Dim kind = f.GetType().Name
             If kind = "MessageBoxForm" Then
                 Messages.Add(CStr(Field(f, "msgbox_text")))
-                DirectCast(Field(f, "buttons"), Button())(MessageButton).PerformClick()
+                DirectCast(Field(f, "buttons"), Button())(0).PerformClick()
             ElseIf kind = "DialogForm" AndAlso TypeOf Field(f, "owner") Is PrintDialog Then
                 DirectCast(Field(Field(f, "owner"), "accept_button"), Button).PerformClick()
             ElseIf kind = "DialogForm" AndAlso TypeOf Field(f, "owner") Is FileDialog Then

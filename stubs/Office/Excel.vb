@@ -124,7 +124,7 @@ Namespace Microsoft.Office.Interop.Excel
     Public Class Range
         Private ReadOnly sheet As Worksheet
         Private ReadOnly top, left, bottom, right As Integer
-        Private countBy As Char = "c"c
+        Private countsColumns As Boolean
 
         Friend Sub New(sheet As Worksheet, top As Integer, left As Integer, bottom As Integer, right As Integer)
             Me.sheet = sheet
@@ -158,21 +158,19 @@ Namespace Microsoft.Office.Interop.Excel
 
         Public ReadOnly Property Rows As Range
             Get
-                Return New Range(sheet, top, left, bottom, right) With {.countBy = "r"c}
+                Return New Range(sheet, top, left, bottom, right)
             End Get
         End Property
 
         Public ReadOnly Property Columns As Range
             Get
-                Return New Range(sheet, top, left, bottom, right) With {.countBy = "k"c}
+                Return New Range(sheet, top, left, bottom, right) With {.countsColumns = True}
             End Get
         End Property
 
         Public ReadOnly Property Count As Integer
             Get
-                If countBy = "r"c Then Return bottom - top + 1
-                If countBy = "k"c Then Return right - left + 1
-                Return (bottom - top + 1) * (right - left + 1)
+                Return If(countsColumns, right - left + 1, bottom - top + 1)
             End Get
         End Property
 
