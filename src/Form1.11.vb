@@ -204,6 +204,7 @@ Partial Public Class Form1
         NomorSuratVerval.Clear()
         NamaVerval.Clear()
         NPMVerval.Clear()
+        ProdiVerval.SelectedIndex = -1
         ProdiVerval.Text = ""
         Sama1.Checked = False
         Sama2.Checked = False

@@ -33,8 +33,8 @@ Partial Public Class Form1
         PeriksaUpdate(Update2, ComboBoxUpdatePada2, 1, semula, sebenarnya)
         PeriksaUpdate(Update3, ComboBoxUpdatePada3, 2, semula, sebenarnya)
         PeriksaUpdate(Update4, ComboBoxUpdatePada4, 3, semula, sebenarnya)
-        semulaGlobal = String.Join(vbCrLf, Nomori(semula))
-        sebenarnyaGlobal = String.Join(vbCrLf, Nomori(sebenarnya))
+        semulaGlobal = String.Join(vbVerticalTab, Nomori(semula))
+        sebenarnyaGlobal = String.Join(vbVerticalTab, Nomori(sebenarnya))
         RichTextBoxSemula.Text = String.Join(vbCrLf, Nomori(semula))
         RichTextBoxSebenarnya.Text = String.Join(vbCrLf, Nomori(sebenarnya))
     End Sub
@@ -210,6 +210,8 @@ Partial Public Class Form1
         If Sama1.Checked Then
             NomorIjazah2.Text = NomorIjazah.Text
         End If
+        ' As NoIjazah does for npm1 and npm2: a 4th digit 4 takes the programme from this number.
+        If NPMVerval.Text.Length >= 4 AndAlso NPMVerval.Text(3) = "4"c Then NPMVerval_TextChanged(sender, e)
     End Sub
 #End Region
 

@@ -40,8 +40,8 @@ Partial Public Class Form1
 
 
     Private Sub SimpanLog_Click(sender As Object, e As EventArgs) Handles SimpanLog.Click
-        ' Periksa apakah data sudah ada dalam koleksi berdasarkan Data1 atau properti lainnya yang sesuai
-        If logData.Any(Function(entry) entry.Judul = nama2.Text) Then
+        ' Periksa apakah data sudah ada dalam koleksi berdasarkan judul LOG yang akan dibuat
+        If logData.Any(Function(entry) entry.Judul = Nomor.Text + " - " + nama2.Text) Then
             MessageBox.Show("Nama LOG sudah ada dalam koleksi.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return
         End If

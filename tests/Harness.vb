@@ -33,10 +33,51 @@ Public Class Harness
     Public Shared Function NewFolder() As String
         Dim dir = Path.Combine(Path.GetTempPath(), "ehehe-" & Guid.NewGuid().ToString("N"))
         Dim updater = Path.Combine(Bin, "updater.exe")
-        Using p = Process.Start(New ProcessStartInfo("bash", $"""{Path.Combine(Repo, "stubs", "waduh.sh")}"" ""{dir}"" ""{updater}""") With {.UseShellExecute = False})
-            p.WaitForExit()
-        End Using
+        RunCommand(New ProcessStartInfo("bash", $"""{Path.Combine(Repo, "stubs", "waduh.sh")}"" ""{dir}"" ""{updater}""") With {.UseShellExecute = False})
         Return dir
+    End Function
+
+    Public Shared Function StartCommand(info As ProcessStartInfo) As Object
+        Return GetType(ProcessStartInfo).Assembly.GetType("System.Diagnostics.Process").GetMethod("Start", {GetType(ProcessStartInfo)}).Invoke(Nothing, {info})
+    End Function
+
+    ''' <summary>
+    ''' Runs a command to its end and gives its exit code (-1 past the time). StartCommand reaches the
+    ''' framework's Process by name: the program's stand-in in stubs/Process has the same full name.
+    ''' </summary>
+    Public Shared Function RunCommand(info As ProcessStartInfo, Optional milliseconds As Integer = 60000) As Integer
+        Using p As IDisposable = StartCommand(info)
+            Dim o As Object = p
+            Return If(o.WaitForExit(milliseconds), o.ExitCode, -1)
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' Runs click with xdg-open's BROWSER pointed at a recorder and no desktop handlers, and gives
+    ''' what was handed to it, waiting for that many names.
+    ''' </summary>
+    Public Function Opened(click As Action, count As Integer) As String()
+        Dim names = {"BROWSER", "XDG_DATA_HOME", "XDG_DATA_DIRS", "XDG_CONFIG_HOME"}
+        Dim saved = names.Select(AddressOf Environment.GetEnvironmentVariable).ToArray()
+        Dim empty = Directory.CreateDirectory(Path.Combine(Folder, "no-handlers")).FullName
+        Dim record = Path.Combine(Folder, "opened.txt")
+        File.WriteAllText(Path.Combine(Folder, "browser.sh"), $"echo ""$1"" >> '{record}'" & vbLf)
+        Dim values = {"sh " & Path.Combine(Folder, "browser.sh"), empty, empty, empty}
+        Try
+            For i = 0 To 3
+                Environment.SetEnvironmentVariable(names(i), values(i))
+            Next
+            click()
+            For i = 1 To 100
+                If File.Exists(record) AndAlso File.ReadAllLines(record).Length >= count Then Exit For
+                Threading.Thread.Sleep(100)
+            Next
+        Finally
+            For i = 0 To 3
+                Environment.SetEnvironmentVariable(names(i), saved(i))
+            Next
+        End Try
+        Return If(File.Exists(record), File.ReadAllLines(record), {})
     End Function
 
     ''' <summary>Runs body on an STA thread with Form1 shown from a fresh (or the given) folder.</summary>

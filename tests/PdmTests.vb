@@ -102,7 +102,9 @@ Public Class PdmTests
                                     f.cewe1.Checked = True
                                     f.cowo2.Checked = True
                                     h.Click(f.SimpanLog)
+                                    h.Click(f.SimpanLog)
                                     Assert.Equal({"12 - Ani Lestary"}, f.ListLog.Items.Cast(Of String)())
+                                    Assert.Equal("Nama LOG sudah ada dalam koleksi.", h.Messages.Last())
                                     Assert.StartsWith("12 - Ani Lestary|Ani Lestari|Ani Lestary|2101001|2101002|", h.Log("LogData.txt"))
                                 End Sub)
         Harness.Run(Sub(h)

@@ -1,4 +1,4 @@
-''' <summary>The SKTL tab's programme and accreditation from the Access table, and range print (jobs 16, 20).</summary>
+''' <summary>The SKTL tab's programme and accreditation from the Access table, range print, Ubah Data and the links (jobs 16, 20, 21, 22).</summary>
 Public Class SktlTests
     <Fact>
     Public Sub NpmAndChoiceLookUpTheAccreditation()
@@ -28,9 +28,7 @@ Public Class SktlTests
         Harness.Run(Sub(h)
                         Dim f = h.Form
                         f.ComboSKTLPRODI.SelectedItem = "Pendidikan Matematika"
-                        Using p = Process.Start(New ProcessStartInfo("sqlite3", "SKTL/DataAkreProdi.accdb ""UPDATE TabelAkreProdi SET Field2 = 'Baik Sekali' WHERE Field1 = 'Pendidikan Matematika'; INSERT INTO TabelAkreProdi VALUES ('Pendidikan Fisika', 'Baik')""") With {.UseShellExecute = False})
-                            p.WaitForExit()
-                        End Using
+                        Harness.RunCommand(New ProcessStartInfo("sqlite3", "SKTL/DataAkreProdi.accdb ""UPDATE TabelAkreProdi SET Field2 = 'Baik Sekali' WHERE Field1 = 'Pendidikan Matematika'; INSERT INTO TabelAkreProdi VALUES ('Pendidikan Fisika', 'Baik')""") With {.UseShellExecute = False})
                         h.Click(f.refreshlabel)
                         Assert.Equal(8, f.ComboSKTLPRODI.Items.Count)
                         Assert.Equal("Data telah diperbaharui", f.refreshlabel.Text)
@@ -63,5 +61,37 @@ Public Class SktlTests
                                 x.Form.NPMSKTL.Text = "2101123"
                             End Sub, prepare:=Sub(dir) File.Delete(Path.Combine(dir, "SKTL", "DataAkreProdi.accdb")))
         Assert.Equal({"Data dalam database telah diubah silahkan tutup dan buka kembali aplikasi ini."}, h.Messages.Distinct())
+    End Sub
+
+    <Fact>
+    Public Sub UbahDataEndsRunningAccessAndOpensTheDatabase()
+        Harness.Run(Sub(h)
+                        Dim access = Path.Combine(h.Folder, "MSACCESS")
+                        Harness.RunCommand(New ProcessStartInfo("cp", $"/bin/sleep ""{access}""") With {.UseShellExecute = False})
+                        Dim running As Object = Harness.StartCommand(New ProcessStartInfo(access, "60") With {.UseShellExecute = False})
+                        Try
+                            Dim opened = h.Opened(Sub() h.Click(h.Form.UbahData), 1)
+                            Assert.True(running.WaitForExit(5000))
+                            Assert.Equal({Path.Combine(h.Folder, "C:\Waduh\SKTL\DataAkreProdi.accdb")}, opened)
+                        Finally
+                            If Not running.HasExited Then running.Kill()
+                        End Try
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub LinksOpenInTheBrowser()
+        Harness.Run(Sub(h)
+                        Dim f = h.Form
+                        Dim opened = h.Opened(Sub()
+                                                  h.Click(f.linklabel)
+                                                  h.Click(f.Label44)
+                                                  h.Click(f.downloadfileSKTL)
+                                              End Sub, 3)
+                        Dim urls = {"https://store.example/developer/example-dev", "https://play.google.com/store/apps/developer?id=Sample+Developer",
+                                    "https://drive.google.com/drive/folders/EXAMPLE_FOLDER_ID?usp=sharing"}
+                        Assert.Equal(urls.OrderBy(Function(u) u), opened.OrderBy(Function(u) u))
+                        Assert.Empty(h.Messages)
+                    End Sub)
     End Sub
 End Class

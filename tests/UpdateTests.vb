@@ -58,10 +58,7 @@ Public Class UpdateTests
         Dim server = Serve("2.4")
         Try
             Dim info As New ProcessStartInfo("mono", $"""{Path.Combine(Harness.Bin, "Ehehe.Tests.exe")}"" ""{folder}"" {server.Prefixes.First()}") With {.UseShellExecute = False}
-            Using child = Process.Start(info)
-                Assert.True(child.WaitForExit(60000))
-                Assert.Equal(0, child.ExitCode)
-            End Using
+            Assert.Equal(0, Harness.RunCommand(info))
             For i = 1 To 100
                 If File.Exists(Path.Combine(folder, "updater.log")) Then Exit For
                 Threading.Thread.Sleep(100)

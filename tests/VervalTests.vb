@@ -12,6 +12,8 @@ Public Class VervalTests
                         f.NomorIjazah.Text = "PBSID 9"
                         f.NPMVerval.Text = "2104001"
                         Assert.Equal("Pendidikan Bahasa, Sastra Indonesia dan Daerah", f.ProdiVerval.SelectedItem)
+                        f.NomorIjazah.Text = "PBSI 9"
+                        Assert.Equal("Pendidikan Bahasa dan Sastra Indonesia", f.ProdiVerval.SelectedItem)
                         f.NPMVerval.Text = "2199"
                         Assert.Equal("Prodi Tidak Diketahui", f.ProdiVerval.Text)
                         f.NPMVerval.Text = "2107001"
@@ -20,6 +22,7 @@ Public Class VervalTests
                         h.Click(f.LogVerval)
                         h.Click(f.ClearVerval)
                         Assert.Equal("", f.ProdiVerval.Text)
+                        Assert.Null(f.ProdiVerval.SelectedItem)
                         f.ListBox1.SelectedIndex = 0
                         Assert.Equal("Pendidikan Bahasa, Sastra Indonesia dan Daerah", f.ProdiVerval.SelectedItem)
                         Assert.Equal("2107001", f.NPMVerval.Text)
@@ -113,7 +116,6 @@ Public Class VervalTests
                                     h.Click(f.LogVerval)
                                     Assert.Equal({"Tulis Nomor Suratnya dulu."}, h.Messages)
                                     LetterTests.FillVerval(f)
-                                    f.Update2.Checked = False
                                     f.cbStatusKeluar.Checked = True
                                     h.Click(f.LogVerval)
                                     h.Click(f.LogVerval)
