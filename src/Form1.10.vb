@@ -105,20 +105,20 @@ Partial Public Class Form1
             ' Saving to the temp path leaves the file at templatePath unchanged, so its
             ' placeholders are still there for the next letter.
             wordDoc.SaveAs2(savePath)
-            wordDoc.PrintOut()
+            wordDoc.PrintOut(Background:=False)
             wordDoc.Close()
-            wordApp.Quit()
 
             MessageBox.Show("Dokumen Word berhasil dicetak.", "Sukses", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
         Catch ex As Exception
             MessageBox.Show("Terjadi kesalahan: " & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
-            ' Finally runs on both success and error and releases the COM references, so wordDoc
-            ' is released only if Open got far enough to assign it.
+            ' Finally runs on both success and error, quits Word and releases the COM references,
+            ' so wordDoc is released only if Open got far enough to assign it.
             If wordDoc IsNot Nothing Then
                 Marshal.ReleaseComObject(wordDoc)
             End If
+            wordApp.Quit(SaveChanges:=False)
             Marshal.ReleaseComObject(wordApp)
         End Try
 

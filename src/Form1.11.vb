@@ -31,10 +31,8 @@ Partial Public Class Form1
             ' Simpan dokumen sebagai file Word baru
             Doc.SaveAs2(TempPath)
 
-            ' Word is closed before the dialog opens; the copy step reads only TempPath.
+            ' The letter is closed before the dialog opens; the copy step reads only TempPath.
             Doc.Close()
-            ' Tutup aplikasi Word
-            wordApplication.Quit()
 
             ' Check LOG
             Dim logBaru As LogEntry2 = New LogEntry2()
@@ -89,6 +87,8 @@ Partial Public Class Form1
             If Not Doc Is Nothing Then
                 Marshal.ReleaseComObject(Doc)
             End If
+            ' Tutup aplikasi Word, on error too, without saving a letter left open
+            wordApplication.Quit(SaveChanges:=False)
             Marshal.ReleaseComObject(wordApplication)
 
         End Try
@@ -183,7 +183,6 @@ Partial Public Class Form1
             wordDoc.SaveAs2(pdfFilePath, Word.WdSaveFormat.wdFormatDocumentDefault)
             ConvertWordToPDF(pdfFilePath, pdfFilePath & ".pdf")
             wordDoc.Close()
-            wordApp.Quit()
 
             If form2Instance IsNot Nothing AndAlso Not form2Instance.IsDisposed Then
                 form2Instance.Close()
@@ -196,6 +195,7 @@ Partial Public Class Form1
             If wordDoc IsNot Nothing Then
                 Marshal.ReleaseComObject(wordDoc)
             End If
+            wordApp.Quit(SaveChanges:=False)
             Marshal.ReleaseComObject(wordApp)
         End Try
     End Sub

@@ -47,8 +47,17 @@ Partial Public Class Form1
         Dim logFilePathDataVerval As String = "LogData.txt"
         Dim backupFolderPath As String = "backup"
 
-        Dim currentLogDataVerval As String = File.ReadAllText(logFilePathVerval)
-        Dim currentLogDataDataVerval As String = File.ReadAllText(logFilePathDataVerval)
+        Dim currentLogDataVerval As String
+        Dim currentLogDataDataVerval As String
+        Try
+            currentLogDataVerval = File.ReadAllText(logFilePathVerval)
+            currentLogDataDataVerval = File.ReadAllText(logFilePathDataVerval)
+        Catch ex As Exception
+            ' A log that does not exist yet or is being written is read again on the next tick.
+            LabelCadangkan1.Text = "Terjadi kesalahan saat mencadangkan berkas LogDataVerval"
+            LabelCadangkan2.Text = "Terjadi kesalahan saat mencadangkan berkas LogData"
+            Return
+        End Try
 
         ' The backup is triggered by a change in content, not by a change in file time. Editing
         ' and then restoring the same text counts as no change.
@@ -226,7 +235,8 @@ Partial Public Class Form1
         End If
     End Sub
     Private Sub refreshlabel_Click(sender As Object, e As EventArgs) Handles refreshlabel.Click
-        ' Buka kembali database
+        ' Buka kembali database, after closing the connection it replaces
+        If conn IsNot Nothing Then conn.Close()
         conn = New OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=C:\Waduh\SKTL\DataAkreProdi.accdb")
         ' The new connection must be open before RefreshData and the programme handler run, since
         ' both read through conn.
@@ -378,8 +388,6 @@ Partial Public Class Form1
 
             ' Tutup dokumen Word
             wordDoc.Close()
-            ' Word is quit only after the conversion has written the PDF.
-            wordApp.Quit()
 
             ' Tampilkan pratinjau PDF di Form2
             If form2Instance IsNot Nothing AndAlso Not form2Instance.IsDisposed Then
@@ -392,10 +400,12 @@ Partial Public Class Form1
         Catch ex As Exception
             MessageBox.Show("Terjadi kesalahan: " & ex.Message)
         Finally
-            ' Runs on success and on failure, so the COM references are released either way.
+            ' Runs on success and on failure, so Word is quit, after the conversion, and the COM
+            ' references are released either way.
             If wordDoc IsNot Nothing Then
                 Marshal.ReleaseComObject(wordDoc)
             End If
+            wordApp.Quit(SaveChanges:=False)
             Marshal.ReleaseComObject(wordApp)
         End Try
     End Sub

@@ -51,9 +51,10 @@ Partial Public Class Form1
                 End If
             End If
         Next
+        ' Only letters change case, so the caret goes back where it was after Text is replaced.
+        Dim caret As Integer = TTLSKTL.SelectionStart
         TTLSKTL.Text = result
-        ' Caret goes to the end because Text was replaced.
-        TTLSKTL.SelectionStart = TTLSKTL.Text.Length
+        TTLSKTL.SelectionStart = caret
     End Sub
 
     'Fungsi Tombol Clear
@@ -135,12 +136,15 @@ Partial Public Class Form1
         If conn IsNot Nothing AndAlso conn.State = ConnectionState.Open Then
             conn.Close()
         End If
+        ' Excel, kept for the uploaded list, quits with the form.
+        If xlApp IsNot Nothing Then xlApp.Quit()
     End Sub
 
     'EXCEL CELL SURAT TUGAS KETERANGAN LULUS
     Private Sub UploadSKTL_Click(sender As Object, e As EventArgs) Handles UploadSKTL.Click
         NPMSKTL.Clear()
-        ' Set before the dialog and cleared afterwards whether the user confirms or cancels.
+        ' Set before the dialog and cleared afterwards whether the user confirms, cancels or the
+        ' file fails to open.
         isUploadInProgress = True
         ' Menampilkan dialog pemilihan file
         Dim openFileDialog As New OpenFileDialog()
@@ -151,28 +155,35 @@ Partial Public Class Form1
             ' Mendapatkan path file yang dipilih
             Dim filePath As String = openFileDialog.FileName
 
-            ' Membuka Excel
-            xlApp = New Excel.Application()
-            xlWorkBook = xlApp.Workbooks.Open(filePath)
-            ' Sheet indexes start at 1, so this is the first sheet.
-            xlWorkSheet = xlWorkBook.Sheets(1)
+            Try
+                ' Membuka Excel once; a new list replaces the previous one, which is closed once
+                ' the new one is open, so a list that fails to open leaves the previous in place
+                If xlApp Is Nothing Then xlApp = New Excel.Application()
+                Dim previousWorkBook As Excel.Workbook = xlWorkBook
+                xlWorkBook = xlApp.Workbooks.Open(filePath)
+                If previousWorkBook IsNot Nothing Then previousWorkBook.Close()
+                ' Sheet indexes start at 1, so this is the first sheet.
+                xlWorkSheet = xlWorkBook.Sheets(1)
 
-            ' Menghitung baris yang benar-benar terisi
-            Dim totalRows As Integer = CountNonEmptyRows(xlWorkSheet)
+                ' Menghitung baris yang benar-benar terisi
+                Dim totalRows As Integer = CountNonEmptyRows(xlWorkSheet)
 
-            ' Memanggil fungsi BacaDataBaris untuk membaca data dari baris ke-2
-            BacaDataBaris(2)
+                ' Memanggil fungsi BacaDataBaris untuk membaca data dari baris ke-2
+                BacaDataBaris(2)
 
-            ' Menampilkan jumlah baris yang benar-benar terisi pada kontrol JumlahBaris
-            JUmlahbaris.Text = "Jumlah Baris: " & totalRows.ToString()
+                ' Menampilkan jumlah baris yang benar-benar terisi pada kontrol JumlahBaris
+                JUmlahbaris.Text = "Jumlah Baris: " & totalRows.ToString()
 
-            'Menetapkan nilai awal UrutNomor dengan 2
-            UrutNomor.Text = "2"
+                'Menetapkan nilai awal UrutNomor dengan 2
+                UrutNomor.Text = "2"
 
-            ' Tandai bahwa file Excel telah diunggah
-            excelUploaded = True
-            ' Mengaktifkan atau menonaktifkan kontrol berdasarkan status excelUploaded
-            SetControlsEnabledStatus()
+                ' Tandai bahwa file Excel telah diunggah
+                excelUploaded = True
+                ' Mengaktifkan atau menonaktifkan kontrol berdasarkan status excelUploaded
+                SetControlsEnabledStatus()
+            Catch ex As Exception
+                MessageBox.Show("Terjadi kesalahan: " & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End Try
         End If
         isUploadInProgress = False
     End Sub

@@ -35,9 +35,9 @@ Partial Public Class Form1
                     ' loaded into them before the template is filled.
                     BacaDataBaris(nomorUrut)
 
-                    ' GetTempFileName creates an empty file and returns its path, and appending
-                    ' ".docx" gives a second, different path that SaveAs2 then writes to.
-                    Dim tempFilePath As String = System.IO.Path.GetTempFileName() & ".docx"
+                    ' A random .docx name in the temp folder that SaveAs2 writes to; the files are
+                    ' deleted once printed.
+                    Dim tempFilePath As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName() & ".docx")
                     Try
                         ' The template is reopened read-only for every row, so each copy starts
                         ' with all placeholders intact and the template file itself is never
@@ -116,6 +116,7 @@ FindText:="{{TANGGALSURAT}}", ReplaceWith:=TanggalSuratSKTL.Text)
                         End If
 
                         wdDoc.SaveAs2(tempFilePath)
+                        wdDoc.Close()
                         ' A path is recorded only after SaveAs2 succeeds, so a row that throws is
                         ' left out of the print run.
                         tempFilePaths.Add(tempFilePath)
@@ -131,6 +132,9 @@ FindText:="{{TANGGALSURAT}}", ReplaceWith:=TanggalSuratSKTL.Text)
                     End Try
 
                 Next
+                ' The loop leaves the counter one past the last row it read.
+                nomorUrut -= 1
+                UrutNomor.Text = nomorUrut
 
                 ' One dialog is shown after all rows are saved, and its printer settings are
                 ' reused for every file. For example, 10 data rows give 10 temp files but only one
@@ -142,13 +146,14 @@ FindText:="{{TANGGALSURAT}}", ReplaceWith:=TanggalSuratSKTL.Text)
                         CetakDokumen(tempFilePath, dialogCetak.PrinterSettings)
                     Next
                 End If
+                tempFilePaths.ForEach(AddressOf File.Delete)
             Else
                 ' Jika checkbox tidak dicentang, cetak hanya data yang dipilih oleh pengguna
                 If Integer.TryParse(UrutNomor.Text, nomorUrut) AndAlso nomorUrut > 0 Then
                     'Untuk Mengambil data lalu dimasukkan ke dalam textbox atau dll
                     BacaDataBaris(nomorUrut)
 
-                    Dim tempFilePath As String = System.IO.Path.GetTempFileName() & ".docx"
+                    Dim tempFilePath As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName() & ".docx")
                     Try
                         wdDoc = wdApp.Documents.Open(sktlwordpath, ReadOnly:=True)
 
@@ -223,6 +228,7 @@ FindText:="{{TANGGALSURAT}}", ReplaceWith:=TanggalSuratSKTL.Text)
                         ' Here the format is given explicitly, whereas the all-rows branch relies
                         ' on SaveAs2's default.
                         wdDoc.SaveAs2(tempFilePath, Word.WdSaveFormat.wdFormatDocumentDefault)
+                        wdDoc.Close()
 
                         Dim dialogCetak As New PrintDialog()
                         ' Printing happens inside the Try, so a printing error is reported by the
@@ -237,6 +243,7 @@ FindText:="{{TANGGALSURAT}}", ReplaceWith:=TanggalSuratSKTL.Text)
                         If wdDoc IsNot Nothing Then
                             Marshal.ReleaseComObject(wdDoc)
                         End If
+                        File.Delete(tempFilePath)
                     End Try
                     ' Unlike the all-rows branch, this adds the path after the Try block, so it is
                     ' recorded even when filling, saving or printing failed, or the print dialog
@@ -244,6 +251,8 @@ FindText:="{{TANGGALSURAT}}", ReplaceWith:=TanggalSuratSKTL.Text)
                     tempFilePaths.Add(tempFilePath)
                 End If
             End If
+        ' Word quits once every row is saved; a document left open by an error is not saved.
+        wdApp.Quit(SaveChanges:=False)
 
     End Sub
 End Class

@@ -10,8 +10,8 @@ Partial Public Class Form1
 
 #Region "UPDATEAN"
     ''' <summary>
-    ''' Each call starts its own Word instance and opens the file read-only. Setting ActivePrinter
-    ''' sends PrintOut to the chosen printer rather than Word's default.
+    ''' Each call starts its own Word instance, opens the file read-only and quits Word at the end.
+    ''' Setting ActivePrinter sends PrintOut to the chosen printer rather than Word's default.
     ''' </summary>
     Private Sub CetakDokumen(filePath As String, printerSettings As Printing.PrinterSettings)
         Dim wordApp As Word.Application = New Word.Application()
@@ -24,8 +24,8 @@ Partial Public Class Form1
             ' Atur printer yang dipilih
             wordApp.ActivePrinter = printerSettings.PrinterName
 
-            ' Cetak dokumen
-            doc.PrintOut()
+            ' Cetak dokumen; PrintOut returns once the job is sent, so Quit cannot cancel it
+            doc.PrintOut(Background:=False)
             doc.Close()
         Catch ex As Exception
             MessageBox.Show("Terjadi kesalahan: " & ex.Message)
@@ -33,6 +33,7 @@ Partial Public Class Form1
             ' The Finally block releases the COM references even when opening or printing throws,
             ' and doc is checked because Open may have failed before assignment.
             If doc IsNot Nothing Then Marshal.ReleaseComObject(doc)
+            wordApp.Quit(SaveChanges:=False)
             Marshal.ReleaseComObject(wordApp)
         End Try
     End Sub
@@ -121,8 +122,8 @@ Partial Public Class Form1
 
         For nomorUrut = startRow To endRow
             BacaDataBaris(nomorUrut) ' Baca data dari baris tertentu
-            ' Simpan dokumen sementara
-            Dim filePath = Path.GetTempFileName() & ".pdf"
+            ' Simpan dokumen sementara, a Word document under a random .docx name
+            Dim filePath = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName() & ".docx")
 
 
             Try
@@ -222,10 +223,12 @@ Partial Public Class Form1
                 End If
 
 
-                ' The letter is saved in Word's default document format, whatever suffix the path
-                ' has.
+                ' The letter is saved in Word's default document format and closed.
                 doc.SaveAs2(filePath, Word.WdSaveFormat.wdFormatDocumentDefault)
+                doc.Close()
 
+                ' Tambahkan path file sementara ke daftar, only once it is saved
+                tempFilePaths.Add(filePath)
             Catch ex As Exception
                 MessageBox.Show("Terjadi kesalahan: " & ex.Message)
 
@@ -233,10 +236,12 @@ Partial Public Class Form1
                 ' Cleanup
                 If doc IsNot Nothing Then Marshal.ReleaseComObject(doc)
             End Try
-
-            ' Tambahkan path file sementara ke daftar
-            tempFilePaths.Add(filePath)
         Next
+        ' The loop leaves the counter one past the last row it read.
+        nomorUrut -= 1
+        UrutNomor.Text = nomorUrut
+        ' Word quits once every row is saved; a document left open by an error is not saved.
+        wordApp.Quit(SaveChanges:=False)
 
         ' Dialog cetak
         Dim printDialog As New PrintDialog()
@@ -247,6 +252,7 @@ Partial Public Class Form1
                 CetakDokumen(tempFilePath, printDialog.PrinterSettings)
             Next
         End If
+        tempFilePaths.ForEach(AddressOf File.Delete)
     End Sub
 #End Region
 

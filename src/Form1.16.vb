@@ -8,9 +8,8 @@ Partial Public Class Form1
     Private Sub Button4_Click_1(sender As Object, e As EventArgs) Handles Button4.Click
 
         Dim filePath As String = "C:\Waduh\SKTL\SKTLWord.docx"
-        ' Appending ".docx" yields a path beside the empty file that GetTempFileName creates, and
-        ' Word saves its output to this suffixed path.
-        Dim pathSimpanSementara As String = Path.GetTempFileName() & ".docx"
+        ' A random .docx name in the temp folder that Word saves its output to; Finally deletes it.
+        Dim pathSimpanSementara As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName() & ".docx")
         Dim appWord As New Word.Application
         Dim doc As Word.Document = Nothing
 
@@ -33,11 +32,10 @@ Partial Public Class Form1
             docContent.Find.Execute(FindText:="{{TANGGALSIDANG}}", ReplaceWith:=TanggalSidangSKTL.Text, Replace:=Word.WdReplace.wdReplaceAll)
             docContent.Find.Execute(FindText:="{{TANGGALSURAT}}", ReplaceWith:=TanggalSuratSKTL.Text, Replace:=Word.WdReplace.wdReplaceAll)
 
-            ' Word saves and quits before the dialog opens, so the copy below reads a finished
-            ' file and Word is not left waiting while the user chooses.
+            ' Word saves and closes the letter before the dialog opens, so the copy below reads a
+            ' finished file that Word no longer holds.
             doc.SaveAs2(pathSimpanSementara)
             doc.Close()
-            appWord.Quit()
 
             Dim sfd As New SaveFileDialog
             sfd.Filter = "SKTL by app (*.docx)|*.docx"
@@ -60,7 +58,10 @@ Partial Public Class Form1
             If doc IsNot Nothing Then
                 Marshal.ReleaseComObject(doc)
             End If
+            ' Word is quit on error too, without saving a letter left open.
+            appWord.Quit(SaveChanges:=False)
             Marshal.ReleaseComObject(appWord)
+            File.Delete(pathSimpanSementara)
 
         End Try
     End Sub
@@ -434,7 +435,7 @@ Partial Public Class Form1
         End If
         UpdateRichTextBox2()
         UpdateRichTextBoxKeluar()
-        PeriksaUpdate(Update1, ComboBoxUpdatePada, 0, semula, sebenarnya)
+        PeriksaUpdate(Update2, ComboBoxUpdatePada2, 1, semula, sebenarnya)
     End Sub
 
     Private Sub Update3_CheckedChanged(sender As Object, e As EventArgs) Handles Update3.CheckedChanged
@@ -446,7 +447,7 @@ Partial Public Class Form1
         End If
         UpdateRichTextBox2()
         UpdateRichTextBoxKeluar()
-        PeriksaUpdate(Update1, ComboBoxUpdatePada, 0, semula, sebenarnya)
+        PeriksaUpdate(Update3, ComboBoxUpdatePada3, 2, semula, sebenarnya)
     End Sub
 
     Private Sub ComboBoxUpdatePada_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBoxUpdatePada.SelectedIndexChanged

@@ -55,8 +55,9 @@ Partial Public Class Form1
                     semula(index) = "Nilai IPK: " & IPK1.Text
                     sebenarnya(index) = "Nilai IPK: " & IPK2.Text
                 Case "Periode Keluar"
-                    semula(index) = "Periode Keluar: " & PeriodeKeluar1.Text
-                    sebenarnya(index) = "Periode Keluar: " & PeriodeKeluar2.Text
+                    ' A box that still shows its hint counts as empty.
+                    semula(index) = "Periode Keluar: " & If(PeriodeKeluar1.Text = "contoh: 2019/2020 Genap", "", PeriodeKeluar1.Text)
+                    sebenarnya(index) = "Periode Keluar: " & If(PeriodeKeluar2.Text = "contoh: 2019/2020 Genap", "", PeriodeKeluar2.Text)
             End Select
         Else
             semula(index) = ""
@@ -68,11 +69,6 @@ Partial Public Class Form1
 
 #Region "Angka IPK Form 1"
     Private Sub IPK1_TextChanged(sender As Object, e As EventArgs) Handles IPK1.TextChanged
-        ' The mirror runs before cleaning, so IPK2 receives the raw text and cleans it in its own
-        ' handler.
-        If Sama2.Checked = True Then
-            IPK2.Text = IPK1.Text
-        End If
         Dim txtBox As TextBox = DirectCast(sender, TextBox)
         Dim allowedChars As String = "0123456789.,"
 
@@ -106,6 +102,10 @@ Partial Public Class Form1
 
         If invalidChar Then
             MessageBox.Show("Hanya angka, titik (.) dan koma (,) yang diperbolehkan.", "Peringatan", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        End If
+        ' The mirror runs after cleaning, so IPK2 receives the clean text and warns nothing twice.
+        If Sama2.Checked = True Then
+            IPK2.Text = IPK1.Text
         End If
     End Sub
 
@@ -406,8 +406,10 @@ Partial Public Class Form1
         ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12
 
         Try
-            Dim wc As New WebClient()
-            Dim logContent As String = wc.DownloadString(logUrl)
+            Dim logContent As String
+            Using wc As New WebClient()
+                logContent = wc.DownloadString(logUrl)
+            End Using
 
             ' Ganti karakter baris untuk tampilan rapi (khususnya dari newline UNIX ke CRLF)
             logContent = logContent.Replace(vbLf, vbCrLf)
@@ -466,9 +468,13 @@ Partial Public Class Form1
     Private Sub DownloadUpdate_Click(sender As Object, e As EventArgs) Handles DownloadUpdate.Click
         ' "updater.exe" is resolved against the working directory. Environment.Exit ends the
         ' process at once without raising FormClosing, which lets the updater replace the running
-        ' files.
-        Process.Start("updater.exe")
-        Environment.Exit(0)
+        ' files. When the updater cannot start, the program says so and keeps running.
+        Try
+            Process.Start("updater.exe")
+            Environment.Exit(0)
+        Catch ex As Exception
+            MessageBox.Show("Terjadi kesalahan: " & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
     End Sub
 
 #End Region

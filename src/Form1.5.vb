@@ -83,7 +83,6 @@ Partial Public Class Form1
             ' The template was opened read-only and the filled copy was saved to the temp path, so
             ' the template file stays unchanged.
             doc.Close()
-            wordApp.Quit()
 
             ' Tampilkan pratinjau PDF
             If form2Instance IsNot Nothing AndAlso Not form2Instance.IsDisposed Then
@@ -101,9 +100,10 @@ Partial Public Class Form1
             ' Bersihkan
             If Not doc Is Nothing Then
                 ' The document reference is released before the application that owns it. Finally
-                ' runs this on both success and error.
+                ' runs this on both success and error, and quits Word on both.
                 Marshal.ReleaseComObject(doc)
             End If
+            wordApp.Quit(SaveChanges:=False)
             Marshal.ReleaseComObject(wordApp)
 
         End Try

@@ -13,11 +13,10 @@ Partial Public Class Form1
         Else
             templatePath = "C:\Waduh\PDM\PDM.docx"
         End If
-        ' GetTempFileName creates an empty .tmp file and returns its path. Appending .docx gives
-        ' the saved copy a separate, unique name, e.g. tmp1A2B.tmp becomes tmp1A2B.tmp.docx.
-        Dim outputPath As String = System.IO.Path.GetTempFileName() & ".docx"
-        ' Starts a separate Word instance that this handler owns; Finally releases its COM
-        ' reference.
+        ' A random name in the temp folder, e.g. kz3vb2ia.1ie.docx; Finally deletes the copy.
+        Dim outputPath As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), System.IO.Path.GetRandomFileName() & ".docx")
+        ' Starts a separate Word instance that this handler owns; Finally quits it and releases
+        ' its COM reference.
         Dim wordApp As New Microsoft.Office.Interop.Word.Application()
         Dim doc As Microsoft.Office.Interop.Word.Document = Nothing
 
@@ -92,22 +91,23 @@ Partial Public Class Form1
             find.Execute(FindText:="{{usulan}}", ReplaceWith:=usulanGlobal, Replace:=Microsoft.Office.Interop.Word.WdReplace.wdReplaceAll)
 
 
-            ' The copy is saved before printing, so the filled file exists even if printing fails.
-            ' PrintOut sends the document to Word's active printer without showing a dialog.
+            ' PrintOut sends the document to Word's active printer without showing a dialog, and
+            ' returns only once the job is sent, so Close and Quit cannot cancel it.
             doc.SaveAs2(outputPath)
-            doc.PrintOut()
+            doc.PrintOut(Background:=False)
             doc.Close()
-            wordApp.Quit()
             MessageBox.Show("Dokumen Word berhasil dicetak.", "Sukses", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Catch ex As Exception
             MessageBox.Show("Terjadi kesalahan: " & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             ' doc is still Nothing if Open failed, and then only the Word application reference is
-            ' released.
+            ' released. Quit runs on error too, and drops a document left open unsaved.
             If doc IsNot Nothing Then
                 Marshal.ReleaseComObject(doc)
             End If
+            wordApp.Quit(SaveChanges:=False)
             Marshal.ReleaseComObject(wordApp)
+            System.IO.File.Delete(outputPath)
         End Try
     End Sub
 

@@ -128,8 +128,9 @@ Partial Public Class Form1
         End If
 
         ' Only the first two characters are read here, so the entry year shows once two characters
-        ' are typed, before the programme does.
-        If npm2.Text.Length >= 2 Then
+        ' are typed, before the programme does; pasted text that does not start with a number
+        ' leaves the years as they are.
+        If npm2.Text.Length >= 2 AndAlso IsNumeric(npm2.Text.Substring(0, 2)) Then
             Dim duaAngkaAwal As String = npm2.Text.Substring(0, 2)
             Dim angkaTengah As Integer = CInt(duaAngkaAwal)
 

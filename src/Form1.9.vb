@@ -13,14 +13,13 @@ Partial Public Class Form1
         Else
             templateFilePath = "C:\Waduh\PDM\PDM.docx"
         End If
-        ' GetTempFileName creates an empty file at its own path, so the appended extension gives a
-        ' separate .docx path that SaveAs2 writes fresh.
-        Dim tempFilePath As String = Path.GetTempFileName() + ".docx"
+        ' A random .docx name in the temp folder that SaveAs2 writes fresh; Finally deletes it.
+        Dim tempFilePath As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName() + ".docx")
         Dim WordApp As WORD.Application = New WORD.Application
         Dim wordDoc As Microsoft.Office.Interop.Word.Document = Nothing
         Try
-            ' Opening inside the Try means a missing or locked template still reaches the Finally
-            ' and releases the Word process object.
+            ' Opening inside the Try means a missing or locked template still reaches the Finally,
+            ' which quits Word and releases the Word process object.
             wordDoc = WordApp.Documents.Open(templateFilePath)
             Dim range As WORD.Range = wordDoc.Content
             With range.Find
@@ -151,11 +150,8 @@ Partial Public Class Form1
 
             wordDoc.Close()
 
-            ' Hentikan proses WordAppication
-
-            WordApp.Quit()
-            ' The log entry is built only after Word has saved and quit. A failure in any
-            ' replacement above skips logging entirely.
+            ' The log entry is built only after Word has saved and closed the letter. A failure in
+            ' any replacement above skips logging entirely.
             Dim newLogEntry As New LogEntry()
             ' The title pairs the letter number with the second student's name, so two letters
             ' with the same number and student share a title.
@@ -204,7 +200,7 @@ Partial Public Class Form1
             ' The log is already written at this point, so cancelling the dialog keeps the entry
             ' but leaves the document only in the temp file.
             If saveDialog.ShowDialog() = DialogResult.OK Then
-                ' Word has quit before this copy, so it no longer holds the temp file open.
+                ' Word has closed the letter before this copy, so it no longer holds the temp file open.
                 ' Passing True overwrites any file already at the chosen name.
                 System.IO.File.Copy(tempFilePath, saveDialog.FileName, True)
                 MessageBox.Show("Dokumen Word berhasil disimpan.", "Sukses", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -221,8 +217,11 @@ Partial Public Class Form1
                 ' release.
                 ReleaseComObject(wordDoc)
             End If
+            ' Hentikan proses WordAppication, on error too, without saving a letter left open
+            WordApp.Quit(SaveChanges:=False)
             ' Kemudian, release WordApp
             ReleaseComObject(WordApp)
+            File.Delete(tempFilePath)
 
         End Try
 

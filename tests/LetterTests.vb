@@ -129,7 +129,27 @@ Public Class LetterTests
     End Sub
 
     <Fact>
+    Public Sub WordQuitsAfterEveryLetterAndWhenTheTemplateIsMissing()
+        Harness.Run(Sub(h)
+                        Dim f = h.Form
+                        Upload(h, "ani", "budi")
+                        FillPdm(f)
+                        FillVerval(f)
+                        f.pilihcetak.Text = "2-3"
+                        Dim running = Microsoft.Office.Interop.Word.Application.Running
+                        Dim letters As Control() = {f.Button1, f.ButtonSave, f.ButtonCetak, f.Hasilpdfverval, f.Saveverval, f.CetakVerval, f.HasilSKTL, f.Button4, f.ButtonPrint, f.PrintPilihan}
+                        Array.ForEach(letters, AddressOf h.Click)
+                        Assert.Equal(running, Microsoft.Office.Interop.Word.Application.Running)
+                        Directory.Delete(Path.Combine(h.Folder, "PDM"), True)
+                        File.Delete(Path.Combine(h.Folder, "SKTL", "SKTLWord.docx"))
+                        Array.ForEach(letters, AddressOf h.Click)
+                        Assert.Equal(running, Microsoft.Office.Interop.Word.Application.Running)
+                    End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SktlUploadFillsRowTwoAndMovesThroughTheRows()
+        Dim running = Microsoft.Office.Interop.Excel.Application.Running
         Harness.Run(Sub(h)
                         Upload(h, "ani", "budi", "citra")
                         Assert.Equal("Jumlah Baris: 4", h.Form.JUmlahbaris.Text)
@@ -150,6 +170,17 @@ Public Class LetterTests
                         Assert.Equal("BUDI", h.Form.NamaSKTL.Text)
                         h.Click(h.Form.ClearSKTL)
                         Assert.Equal("", h.Form.NamaSKTL.Text)
+                        Upload(h, "dedi")
+                        Assert.Equal(running + 1, Microsoft.Office.Interop.Excel.Application.Running)
+                        Dim broken = Path.Combine(h.Folder, "rusak.xlsx")
+                        File.WriteAllText(broken, "bukan buku kerja")
+                        h.FileAnswers.Enqueue(broken)
+                        h.Click(h.Form.UploadSKTL)
+                        Assert.StartsWith("Terjadi kesalahan: ", h.Messages.Last())
+                        h.Form.ComboSKTLPRODI.SelectedItem = "Administrasi Pendidikan"
+                        Assert.Equal("Baik Sekali", h.Form.TextAKreSTKL.Text)
+                        h.Form.Close()
+                        Assert.Equal(running, Microsoft.Office.Interop.Excel.Application.Running)
                     End Sub)
     End Sub
 

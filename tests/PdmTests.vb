@@ -43,6 +43,8 @@ Public Class PdmTests
                         f.npm2.Text = "0509"
                         Assert.Equal("Prodi Tidak Diketahui", f.ComboBoxProdi2.Text)
                         Assert.Equal("2005 - 2006", f.TextBoxKTM.Text)
+                        f.npm2.Text = "A5"
+                        Assert.Equal("2005 - 2006", f.TextBoxKTM.Text)
                         f.npm2.Text = "210"
                         Assert.Equal("", f.ComboBoxProdi2.Text)
                         f.npm1.Text = "2104001"
@@ -160,6 +162,9 @@ Public Class PdmTests
                         Assert.Single(Directory.GetFiles(Path.Combine(h.Folder, "backup")))
                         tick()
                         Assert.Equal("Tidak ada perubahan pada Data", f.LabelCadangkan2.Text)
+                        File.Delete(Path.Combine(h.Folder, "LogDataVerval.txt"))
+                        tick()
+                        Assert.Equal("Terjadi kesalahan saat mencadangkan berkas LogDataVerval", f.LabelCadangkan1.Text)
                     End Sub)
     End Sub
 End Class

@@ -47,6 +47,9 @@ Public Class SktlTests
                                 Assert.Equal({"Format salah contohnya 1-3"}, x.Messages)
                                 x.Form.pilihcetak.Text = "3-4"
                                 x.Click(x.Form.PrintPilihan)
+                                x.Click(x.Form.PrevSKTL)
+                                Assert.Equal("3", x.Form.UrutNomor.Text)
+                                Assert.Equal("BUDI", x.Form.NamaSKTL.Text)
                             End Sub)
         Dim pages = Printed(h.Folder)
         Assert.Equal(2, pages.Length)

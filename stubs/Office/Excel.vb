@@ -14,10 +14,17 @@ Namespace Microsoft.Office.Interop.Excel
         xlUp = -4162
     End Enum
 
+    ' Each Application stands for an Excel process, running from New until Quit; Running counts them.
     Public Class Application
+        Public Shared Property Running As Integer
         Public ReadOnly Property Workbooks As New Workbooks()
 
+        Public Sub New()
+            Running += 1
+        End Sub
+
         Public Sub Quit()
+            Running -= 1
         End Sub
     End Class
 

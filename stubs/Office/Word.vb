@@ -20,15 +20,23 @@ Namespace Microsoft.Office.Interop.Word
         wdFormatPDF = 17
     End Enum
 
+    ' Each Application stands for a Word process, running from New until Quit; Running counts them.
     Public Class Application
+        Public Shared Property Running As Integer
         Public Property ActivePrinter As String = ""
         Public ReadOnly Property Documents As Documents
+        Private hasQuit As Boolean
 
         Public Sub New()
             Documents = New Documents(Me)
+            Running += 1
         End Sub
 
-        Public Sub Quit()
+        ' As with Word, a second Quit fails: the process is gone.
+        Public Sub Quit(Optional SaveChanges As Object = Nothing)
+            If hasQuit Then Throw New System.Runtime.InteropServices.COMException("The RPC server is unavailable.")
+            hasQuit = True
+            Running -= 1
         End Sub
     End Class
 
@@ -81,7 +89,7 @@ Namespace Microsoft.Office.Interop.Word
         End Sub
 
         ' The printer is a device: the stand-in writes what was printed as a PDF into printer\<name>\.
-        Public Sub PrintOut()
+        Public Sub PrintOut(Optional Background As Object = Nothing)
             Dim name = If(String.IsNullOrEmpty(app.ActivePrinter), "default", app.ActivePrinter)
             For Each c In Path.GetInvalidFileNameChars()
                 name = name.Replace(c, "_"c)
