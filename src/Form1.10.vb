@@ -13,7 +13,8 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Button6_Click(sender As Object, e As EventArgs) Handles CetakVerval.Click
         Dim templatePath As String = "C:\Waduh\PDM\Verval.docx"
-        Dim savePath As String = System.IO.Path.GetTempFileName() + ".docx"
+        ' A random .docx name in the temp folder; Finally deletes the copy.
+        Dim savePath As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), System.IO.Path.GetRandomFileName() + ".docx")
 
         Dim wordApp As Microsoft.Office.Interop.Word.Application = New Microsoft.Office.Interop.Word.Application()
         Dim wordDoc As Microsoft.Office.Interop.Word.Document = Nothing
@@ -120,6 +121,7 @@ Partial Public Class Form1
             End If
             wordApp.Quit(SaveChanges:=False)
             Marshal.ReleaseComObject(wordApp)
+            File.Delete(savePath)
         End Try
 
 

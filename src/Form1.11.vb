@@ -14,8 +14,8 @@ Partial Public Class Form1
         Dim Path As String = "C:\Waduh\PDM\Verval.docx"
 
         ' The filled letter is saved to this temporary path, never over the template, and the
-        ' user's chosen file is later copied from here.
-        Dim TempPath As String = System.IO.Path.GetTempFileName() + ".docx"
+        ' user's chosen file is later copied from here; Finally deletes it.
+        Dim TempPath As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), System.IO.Path.GetRandomFileName() + ".docx")
 
         Dim wordApplication As Word.Application = New Word.Application()
 
@@ -90,6 +90,7 @@ Partial Public Class Form1
             ' Tutup aplikasi Word, on error too, without saving a letter left open
             wordApplication.Quit(SaveChanges:=False)
             Marshal.ReleaseComObject(wordApplication)
+            System.IO.File.Delete(TempPath)
 
         End Try
     End Sub

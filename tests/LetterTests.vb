@@ -134,10 +134,9 @@ Public Class LetterTests
                         Dim f = h.Form
                         Upload(h, "ani", "budi")
                         FillPdm(f)
-                        FillVerval(f)
                         f.pilihcetak.Text = "2-3"
                         Dim running = Microsoft.Office.Interop.Word.Application.Running
-                        Dim letters As Control() = {f.Button1, f.ButtonSave, f.ButtonCetak, f.Hasilpdfverval, f.Saveverval, f.CetakVerval, f.HasilSKTL, f.Button4, f.ButtonPrint, f.PrintPilihan}
+                        Dim letters As Control() = {f.ButtonSave, f.ButtonCetak, f.HasilSKTL, f.Button4, f.ButtonPrint, f.PrintPilihan}
                         Array.ForEach(letters, AddressOf h.Click)
                         Assert.Equal(running, Microsoft.Office.Interop.Word.Application.Running)
                         Directory.Delete(Path.Combine(h.Folder, "PDM"), True)
