@@ -198,7 +198,7 @@ Partial Public Class Form1
             saveDialog.InitialDirectory = "C:\Users\Pengguna\Downloads\ContohAppSurat"
 
             ' The log is already written at this point, so cancelling the dialog keeps the entry
-            ' but leaves the document only in the temp file.
+            ' but saves the document nowhere.
             If saveDialog.ShowDialog() = DialogResult.OK Then
                 ' Word has closed the letter before this copy, so it no longer holds the temp file open.
                 ' Passing True overwrites any file already at the chosen name.
