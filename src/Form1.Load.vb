@@ -418,7 +418,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' Setting Handled drops the typed character. Control characters such as Backspace always pass.
     ''' </summary>
-    Private Sub TextBox1_KeyPress(sender As Object, e As KeyPressEventArgs) Handles nama1.KeyPress
+    Private Sub nama1_KeyPress(sender As Object, e As KeyPressEventArgs) Handles nama1.KeyPress
         ' Memeriksa apakah inputan adalah huruf, spasi, atau tanda minus
         If Not (Char.IsLetter(e.KeyChar) OrElse Char.IsControl(e.KeyChar) OrElse Char.IsWhiteSpace(e.KeyChar) OrElse e.KeyChar = "-"c) Then
             ' Jika inputan bukan huruf, spasi, atau tanda minus, batalkan inputan
@@ -427,7 +427,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub TextBox2_KeyPress(sender As Object, e As KeyPressEventArgs) Handles nama2.KeyPress
+    Private Sub nama2_KeyPress(sender As Object, e As KeyPressEventArgs) Handles nama2.KeyPress
         ' Memeriksa apakah inputan adalah huruf, spasi, atau tanda minus
         If Not (Char.IsLetter(e.KeyChar) OrElse Char.IsControl(e.KeyChar) OrElse Char.IsWhiteSpace(e.KeyChar) OrElse e.KeyChar = "-"c) Then
             ' Jika inputan bukan huruf, spasi, atau tanda minus, batalkan inputan
@@ -462,7 +462,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub TextBox3_KeyPress(sender As Object, e As KeyPressEventArgs) Handles npm1.KeyPress, NPMVerval.KeyPress
+    Private Sub npm1_KeyPress(sender As Object, e As KeyPressEventArgs) Handles npm1.KeyPress, NPMVerval.KeyPress
 
         ' Memeriksa apakah inputan adalah angka
         If Not (Char.IsDigit(e.KeyChar) OrElse Char.IsControl(e.KeyChar)) Then
@@ -472,7 +472,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub TextBox4_KeyPress(sender As Object, e As KeyPressEventArgs) Handles npm2.KeyPress
+    Private Sub npm2_KeyPress(sender As Object, e As KeyPressEventArgs) Handles npm2.KeyPress
 
         ' Memeriksa apakah inputan adalah angka
         If Not (Char.IsDigit(e.KeyChar) OrElse Char.IsControl(e.KeyChar)) Then

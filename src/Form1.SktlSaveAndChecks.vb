@@ -5,7 +5,7 @@ Imports System.Runtime.InteropServices
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Private Sub Button4_Click_1(sender As Object, e As EventArgs) Handles Button4.Click
+    Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
 
         Dim filePath As String = "C:\Waduh\SKTL\SKTLWord.docx"
         ' A random .docx name in the temp folder that Word saves its output to; Finally deletes it.

@@ -11,7 +11,7 @@ Partial Public Class Form1
     ''' Fills the Word template's {{...}} placeholders and the three status boxes, saves a copy to a
     ''' temp path, then prints it.
     ''' </summary>
-    Private Sub Button6_Click(sender As Object, e As EventArgs) Handles CetakVerval.Click
+    Private Sub CetakVerval_Click(sender As Object, e As EventArgs) Handles CetakVerval.Click
         Dim templatePath As String = "C:\Waduh\PDM\Verval.docx"
         ' A random .docx name in the temp folder; Finally deletes the copy.
         Dim savePath As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), System.IO.Path.GetRandomFileName() + ".docx")
