@@ -44,14 +44,14 @@ Partial Public Class Form1
     End Sub
     Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Timer1.Tick
         Dim logFilePathVerval As String = "LogDataVerval.txt"
-        Dim logFilePathDataVerval As String = "LogData.txt"
+        Dim logFilePathData As String = "LogData.txt"
         Dim backupFolderPath As String = "backup"
 
         Dim currentLogDataVerval As String
-        Dim currentLogDataDataVerval As String
+        Dim currentLogData As String
         Try
             currentLogDataVerval = File.ReadAllText(logFilePathVerval)
-            currentLogDataDataVerval = File.ReadAllText(logFilePathDataVerval)
+            currentLogData = File.ReadAllText(logFilePathData)
         Catch ex As Exception
             ' A log that does not exist yet or is being written is read again on the next tick.
             LabelCadangkan1.Text = "Terjadi kesalahan saat mencadangkan berkas LogDataVerval"
@@ -93,7 +93,7 @@ Partial Public Class Form1
         End If
 
         ' Periksa perubahan untuk logfilePath2
-        If currentLogDataDataVerval <> previousLogData2 Then
+        If currentLogData <> previousLogData2 Then
             ' Lakukan pencadangan untuk logfilePath2
             Try
                 If Not Directory.Exists(backupFolderPath) Then
@@ -101,17 +101,17 @@ Partial Public Class Form1
                 End If
 
                 Dim waktuCadangan As String = DateTime.Now.ToString("yyyyMMddHHmmss")
-                Dim backupFilePathDataVerval As String = Path.Combine(backupFolderPath, "LogData_" & waktuCadangan & ".txt")
+                Dim backupFilePathData As String = Path.Combine(backupFolderPath, "LogData_" & waktuCadangan & ".txt")
 
                 ' Same rule as the first file: the snapshot moves forward only on a successful
                 ' copy.
-                File.Copy(logFilePathDataVerval, backupFilePathDataVerval)
+                File.Copy(logFilePathData, backupFilePathData)
 
                 ' Perbarui nilai previousLogData2
-                previousLogData2 = currentLogDataDataVerval
+                previousLogData2 = currentLogData
 
                 ' Tampilkan informasi pencadangan pada Label2
-                LabelCadangkan2.Text = "Berkas LogData berhasil dicadangkan ke " & backupFilePathDataVerval
+                LabelCadangkan2.Text = "Berkas LogData berhasil dicadangkan ke " & backupFilePathData
             Catch ex As Exception
                 ' Tampilkan pesan kesalahan pada Label2
                 LabelCadangkan2.Text = "Terjadi kesalahan saat mencadangkan berkas LogData"
@@ -277,7 +277,7 @@ Partial Public Class Form1
     Private Sub NPMSKTL_TextChanged(sender As Object, e As EventArgs) Handles NPMSKTL.TextChanged
         TextAKreSTKL.Text = "-"
         If NPMSKTL.Text.Length >= 4 Then
-            Dim actualPrefix As String = NPMSKTL.Text.Substring(2, 2)
+            Dim kodeProdi As String = NPMSKTL.Text.Substring(2, 2)
             Dim prefixNum As Integer
             ' A failed parse leaves prefixNum at 0. Non-numeric leading characters therefore fall
             ' into the "< 15" branch.
@@ -297,7 +297,7 @@ Partial Public Class Form1
             Else
                 ' Jika karakter keempat bukan 4
                 ' Periksa angka prodi
-                Select Case actualPrefix
+                Select Case kodeProdi
                     Case "01"
                         ComboSKTLPRODI.Text = "Bimbingan dan Konseling"
                     Case "02"
@@ -357,7 +357,7 @@ Partial Public Class Form1
         Dim templatePath As String = "C:\Waduh\SKTL\SKTLWord.docx"
         ' GetTempFileName creates an empty .tmp file. For example, tmpAB12.tmp becomes
         ' tmpAB12.tmp.pdf, which holds the Word document, and the PDF goes to tmpAB12.tmp.pdf.pdf.
-        Dim pdfFilePath As String = Path.GetTempFileName() & ".pdf"
+        Dim tempWordFilePath As String = Path.GetTempFileName() & ".pdf"
 
         Try
             ' Buka templat Word
@@ -381,10 +381,10 @@ Partial Public Class Form1
             range.Find.Execute(FindText:="{{TANGGALSURAT}}", ReplaceWith:=TanggalSuratSKTL.Text, Replace:=Microsoft.Office.Interop.Word.WdReplace.wdReplaceAll)
 
             ' Simpan dokumen Word setelah penggantian placeholder ke berkas sementara
-            wordDoc.SaveAs2(pdfFilePath, Microsoft.Office.Interop.Word.WdSaveFormat.wdFormatDocumentDefault)
+            wordDoc.SaveAs2(tempWordFilePath, Microsoft.Office.Interop.Word.WdSaveFormat.wdFormatDocumentDefault)
 
             ' Konversi Word ke PDF
-            ConvertWordToPDF(pdfFilePath, pdfFilePath & ".pdf")
+            ConvertWordToPDF(tempWordFilePath, tempWordFilePath & ".pdf")
 
             ' Tutup dokumen Word
             wordDoc.Close()
@@ -395,7 +395,7 @@ Partial Public Class Form1
                 form2Instance.Close()
             End If
             ' Form2 gets the converted PDF, with its doubled .pdf suffix.
-            form2Instance = New Form2(pdfFilePath & ".pdf")
+            form2Instance = New Form2(tempWordFilePath & ".pdf")
             form2Instance.Show()
         Catch ex As Exception
             MessageBox.Show("Terjadi kesalahan: " & ex.Message)

@@ -494,14 +494,14 @@ Partial Public Class Form1
 
     Private Class LogEntry
         Public Property Judul As String
-        Public Property Data1 As String
-        Public Property Data2 As String
-        Public Property Data3 As String
-        Public Property Data4 As String
+        Public Property nama1 As String
+        Public Property nama2 As String
+        Public Property npm1 As String
+        Public Property npm2 As String
         Public Property nik1 As String
         Public Property nik2 As String
-        Public Property Data7 As String
-        Public Property Data8 As String
+        Public Property gender1 As String
+        Public Property gender2 As String
         Public Property DataTanggal As String
         Public Property nomorsurat As String
         Public Property nomorsurat2 As String

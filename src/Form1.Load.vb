@@ -88,10 +88,10 @@ Partial Public Class Form1
 
 
         ' This path is absolute on drive C, unlike the log paths further down.
-        Dim fileBilanganBulat As String = "C:\Waduh\alasan.txt" ' Ganti dengan lokasi file Anda
-        If System.IO.File.Exists(fileBilanganBulat) Then
+        Dim fileAlasan As String = "C:\Waduh\alasan.txt" ' Ganti dengan lokasi file Anda
+        If System.IO.File.Exists(fileAlasan) Then
             ' Baca semua baris dari file
-            Dim allLines As String() = System.IO.File.ReadAllLines(fileBilanganBulat)
+            Dim allLines As String() = System.IO.File.ReadAllLines(fileAlasan)
 
             ' Kosongkan ComboBox pilihalasan
             ComboBoxpilihalasan.Items.Clear()
@@ -107,7 +107,7 @@ Partial Public Class Form1
         Else
             ' A missing file is not fatal. Loading continues, and the reason list keeps whatever
             ' items it already had.
-            MessageBox.Show("File tidak ditemukan di lokasi: " & fileBilanganBulat, "Peringatan", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            MessageBox.Show("File tidak ditemukan di lokasi: " & fileAlasan, "Peringatan", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End If
 
         SetPeriodeHint()

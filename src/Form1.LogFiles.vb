@@ -13,7 +13,7 @@ Partial Public Class Form1
                     ' index, 27 in all. Adding, removing or reordering one here needs the same
                     ' change there. A value that itself contains "|" splits into extra fields and
                     ' shifts every later field on reload.
-                    writer.WriteLine(entry.Judul & "|" & entry.Data1 & "|" & entry.Data2 & "|" & entry.Data3 & "|" & entry.Data4 & "|" & entry.DataTanggal & "|" & entry.nomorsurat & "|" & entry.datatempat1 & "|" & entry.datatempat2 & "|" & entry.tanggallahir1 & "|" & entry.tanggallahir2 & "|" & entry.bulanbro & "|" & entry.prodi1 & "|" & entry.prodi2 & "|" & entry.datetime & "|" & entry.tahunKTM & "|" & entry.datausulan & "|" & entry.dataperbaikan & "|" & entry.alasan & "|" & entry.dataawal & "|" & entry.nomorijazah & "|" & entry.nomorsurat2 & "|" & entry.nomorsurat3 & "|" & entry.nik1 & "|" & entry.nik2 & "|" & entry.Data7 & "|" & entry.Data8)
+                    writer.WriteLine(entry.Judul & "|" & entry.nama1 & "|" & entry.nama2 & "|" & entry.npm1 & "|" & entry.npm2 & "|" & entry.DataTanggal & "|" & entry.nomorsurat & "|" & entry.datatempat1 & "|" & entry.datatempat2 & "|" & entry.tanggallahir1 & "|" & entry.tanggallahir2 & "|" & entry.bulanbro & "|" & entry.prodi1 & "|" & entry.prodi2 & "|" & entry.datetime & "|" & entry.tahunKTM & "|" & entry.datausulan & "|" & entry.dataperbaikan & "|" & entry.alasan & "|" & entry.dataawal & "|" & entry.nomorijazah & "|" & entry.nomorsurat2 & "|" & entry.nomorsurat3 & "|" & entry.nik1 & "|" & entry.nik2 & "|" & entry.gender1 & "|" & entry.gender2)
                 Next
             End Using
         Catch ex As Exception
@@ -52,10 +52,10 @@ Partial Public Class Form1
                         If parts.Length >= 27 Then
                             Dim entry As New LogEntry()
                             entry.Judul = parts(0)
-                            entry.Data1 = parts(1)
-                            entry.Data2 = parts(2)
-                            entry.Data3 = parts(3)
-                            entry.Data4 = parts(4)
+                            entry.nama1 = parts(1)
+                            entry.nama2 = parts(2)
+                            entry.npm1 = parts(3)
+                            entry.npm2 = parts(4)
                             entry.DataTanggal = parts(5)
                             entry.nomorsurat = parts(6)
                             entry.datatempat1 = parts(7)
@@ -76,8 +76,8 @@ Partial Public Class Form1
                             entry.nomorsurat3 = parts(22)
                             entry.nik1 = parts(23)
                             entry.nik2 = parts(24)
-                            entry.Data7 = parts(25)
-                            entry.Data8 = parts(26)
+                            entry.gender1 = parts(25)
+                            entry.gender2 = parts(26)
 
                             ' logData and ListLog gain items in step, so a list index is also a
                             ' logData index. ListLog_SelectedIndexChanged depends on this, so
@@ -145,14 +145,14 @@ Partial Public Class Form1
         ' holding more items than logData.
         If selectedIndex >= 0 AndAlso selectedIndex < logData.Count Then
             Dim selectedEntry As LogEntry = logData(selectedIndex)
-            nama1.Text = selectedEntry.Data1
-            nama2.Text = selectedEntry.Data2
-            npm1.Text = selectedEntry.Data3
-            npm2.Text = selectedEntry.Data4
+            nama1.Text = selectedEntry.nama1
+            nama2.Text = selectedEntry.nama2
+            npm1.Text = selectedEntry.npm1
+            npm2.Text = selectedEntry.npm2
             nik1.Text = selectedEntry.nik1
             nik2.Text = selectedEntry.nik2
-            gender1 = selectedEntry.Data7
-            gender2 = selectedEntry.Data8
+            gender1 = selectedEntry.gender1
+            gender2 = selectedEntry.gender2
             simpantanggal.Text = selectedEntry.DataTanggal
             Nomor.Text = selectedEntry.nomorsurat
             tempatlahir1.Text = selectedEntry.datatempat1
@@ -186,11 +186,11 @@ Partial Public Class Form1
                 cowo1.Checked = False
             End If
 
-            ' Data8 is the same value just assigned to gender2.
-            If selectedEntry.Data8 = "Perempuan" Then
+            ' selectedEntry.gender2 is the same value just assigned to gender2.
+            If selectedEntry.gender2 = "Perempuan" Then
                 cewe2.Checked = True
                 cowo2.Checked = False
-            ElseIf selectedEntry.Data8 = "Laki-laki" Then
+            ElseIf selectedEntry.gender2 = "Laki-laki" Then
                 cowo2.Checked = True
                 cewe2.Checked = False
             Else

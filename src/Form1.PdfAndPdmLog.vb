@@ -57,10 +57,10 @@ Partial Public Class Form1
         ' The title joins the letter number and the name. For example, "12" and "Ani" give "12 -
         ' Ani".
         newLogEntry.Judul = Nomor.Text + " - " + nama2.Text ' Simpan nama2 sebagai judul LOG
-        newLogEntry.Data1 = nama1.Text
-        newLogEntry.Data2 = nama2.Text
-        newLogEntry.Data3 = npm1.Text
-        newLogEntry.Data4 = npm2.Text
+        newLogEntry.nama1 = nama1.Text
+        newLogEntry.nama2 = nama2.Text
+        newLogEntry.npm1 = npm1.Text
+        newLogEntry.npm2 = npm2.Text
         newLogEntry.DataTanggal = simpantanggal.Text
         newLogEntry.nomorsurat = Nomor.Text
         newLogEntry.datatempat1 = tempatlahir1.Text
@@ -82,8 +82,8 @@ Partial Public Class Form1
         newLogEntry.nomorsurat3 = nomor3.Text
         newLogEntry.nik1 = nik1.Text
         newLogEntry.nik2 = nik2.Text
-        newLogEntry.Data7 = gender1
-        newLogEntry.Data8 = gender2
+        newLogEntry.gender1 = gender1
+        newLogEntry.gender2 = gender2
 
 
         ' Tambahkan entri baru ke koleksi logData

@@ -15,130 +15,130 @@ Partial Public Class Form1
         End If
         ' A random .docx name in the temp folder that SaveAs2 writes fresh; Finally deletes it.
         Dim tempFilePath As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName() + ".docx")
-        Dim WordApp As WORD.Application = New WORD.Application
+        Dim WordApp As Word.Application = New Word.Application
         Dim wordDoc As Microsoft.Office.Interop.Word.Document = Nothing
         Try
             ' Opening inside the Try means a missing or locked template still reaches the Finally,
             ' which quits Word and releases the Word process object.
             wordDoc = WordApp.Documents.Open(templateFilePath)
-            Dim range As WORD.Range = wordDoc.Content
+            Dim range As Word.Range = wordDoc.Content
             With range.Find
                 ' Each placeholder is replaced in every occurrence across the document. The
                 ' template must spell it exactly, braces included. Execute's result is not
                 ' checked, so a placeholder absent from the template is silently skipped.
-                .Execute(FindText:="{{nama1}}", ReplaceWith:=nama1.Text, Replace:=WORD.WdReplace.wdReplaceAll)
+                .Execute(FindText:="{{nama1}}", ReplaceWith:=nama1.Text, Replace:=Word.WdReplace.wdReplaceAll)
             End With
 
             With range.Find
-                .Execute(FindText:="{{nama2}}", ReplaceWith:=nama2.Text, Replace:=WORD.WdReplace.wdReplaceAll)
+                .Execute(FindText:="{{nama2}}", ReplaceWith:=nama2.Text, Replace:=Word.WdReplace.wdReplaceAll)
             End With
             With range.Find
-                .Execute(FindText:="{{npm1}}", ReplaceWith:=npm1.Text, Replace:=WORD.WdReplace.wdReplaceAll)
+                .Execute(FindText:="{{npm1}}", ReplaceWith:=npm1.Text, Replace:=Word.WdReplace.wdReplaceAll)
             End With
             With range.Find
-                .Execute(FindText:="{{npm2}}", ReplaceWith:=npm2.Text, Replace:=WORD.WdReplace.wdReplaceAll)
+                .Execute(FindText:="{{npm2}}", ReplaceWith:=npm2.Text, Replace:=Word.WdReplace.wdReplaceAll)
             End With
             With range.Find
-                .Execute(FindText:="{{nik1}}", ReplaceWith:=nik1.Text, Replace:=WORD.WdReplace.wdReplaceAll)
+                .Execute(FindText:="{{nik1}}", ReplaceWith:=nik1.Text, Replace:=Word.WdReplace.wdReplaceAll)
             End With
             With range.Find
-                .Execute(FindText:="{{nik2}}", ReplaceWith:=nik2.Text, Replace:=WORD.WdReplace.wdReplaceAll)
-            End With
-
-            With range.Find
-                .Execute(FindText:="{{nik2}}", ReplaceWith:=nik2.Text, Replace:=WORD.WdReplace.wdReplaceAll)
+                .Execute(FindText:="{{nik2}}", ReplaceWith:=nik2.Text, Replace:=Word.WdReplace.wdReplaceAll)
             End With
 
             With range.Find
-                .Execute(FindText:="{{gender1}}", ReplaceWith:=gender1, Replace:=WORD.WdReplace.wdReplaceAll)
+                .Execute(FindText:="{{nik2}}", ReplaceWith:=nik2.Text, Replace:=Word.WdReplace.wdReplaceAll)
+            End With
+
+            With range.Find
+                .Execute(FindText:="{{gender1}}", ReplaceWith:=gender1, Replace:=Word.WdReplace.wdReplaceAll)
 
             End With
             'kode gender 2'
             With range.Find
-                .Execute(FindText:="{{gender2}}", ReplaceWith:=gender2, Replace:=WORD.WdReplace.wdReplaceAll)
+                .Execute(FindText:="{{gender2}}", ReplaceWith:=gender2, Replace:=Word.WdReplace.wdReplaceAll)
 
             End With
             'kode tanggal surat'
             With range.Find
-                .Execute(FindText:="{{tglsurat}}", ReplaceWith:=simpantanggal.Text, Replace:=WORD.WdReplace.wdReplaceAll)
+                .Execute(FindText:="{{tglsurat}}", ReplaceWith:=simpantanggal.Text, Replace:=Word.WdReplace.wdReplaceAll)
 
             End With
             With range.Find
-                .Execute(FindText:="{{nomorsurat}}", ReplaceWith:=Nomor.Text, Replace:=WORD.WdReplace.wdReplaceAll)
+                .Execute(FindText:="{{nomorsurat}}", ReplaceWith:=Nomor.Text, Replace:=Word.WdReplace.wdReplaceAll)
             End With
             With range.Find
-                .Execute(FindText:="{{salahpada}}", ReplaceWith:=Jenis_Salah.Text, Replace:=WORD.WdReplace.wdReplaceAll)
+                .Execute(FindText:="{{salahpada}}", ReplaceWith:=Jenis_Salah.Text, Replace:=Word.WdReplace.wdReplaceAll)
 
             End With
             'kode tempat lahir 1'
             With range.Find
-                .Execute(FindText:="{{tlahir1}}", ReplaceWith:=tempatlahir1.Text, Replace:=WORD.WdReplace.wdReplaceAll)
+                .Execute(FindText:="{{tlahir1}}", ReplaceWith:=tempatlahir1.Text, Replace:=Word.WdReplace.wdReplaceAll)
 
             End With
             'kode tempat lahir 2'
             With range.Find
-                .Execute(FindText:="{{tlahir2}}", ReplaceWith:=tempatlahir2.Text, Replace:=WORD.WdReplace.wdReplaceAll)
+                .Execute(FindText:="{{tlahir2}}", ReplaceWith:=tempatlahir2.Text, Replace:=Word.WdReplace.wdReplaceAll)
 
             End With
             'kode tanggal 1'
             With range.Find
-                .Execute(FindText:="{{tgl1}}", ReplaceWith:=tanggal1.Text, Replace:=WORD.WdReplace.wdReplaceAll)
+                .Execute(FindText:="{{tgl1}}", ReplaceWith:=tanggal1.Text, Replace:=Word.WdReplace.wdReplaceAll)
 
             End With
             'kode tanggal 2'
             With range.Find
-                .Execute(FindText:="{{tgl2}}", ReplaceWith:=tanggal2.Text, Replace:=WORD.WdReplace.wdReplaceAll)
+                .Execute(FindText:="{{tgl2}}", ReplaceWith:=tanggal2.Text, Replace:=Word.WdReplace.wdReplaceAll)
 
             End With
             With range.Find
                 ' SelectedItem is passed as an object, so nothing is selected in the combo box
                 ' unless the user picked an entry.
-                .Execute(FindText:="{{bulanromawi}}", ReplaceWith:=ComboBox1.SelectedItem, Replace:=WORD.WdReplace.wdReplaceAll)
+                .Execute(FindText:="{{bulanromawi}}", ReplaceWith:=ComboBox1.SelectedItem, Replace:=Word.WdReplace.wdReplaceAll)
             End With
             With range.Find
-                .Execute(FindText:="{{prodi1}}", ReplaceWith:=ComboBoxProdi1.SelectedItem, Replace:=WORD.WdReplace.wdReplaceAll)
+                .Execute(FindText:="{{prodi1}}", ReplaceWith:=ComboBoxProdi1.SelectedItem, Replace:=Word.WdReplace.wdReplaceAll)
             End With
             With range.Find
-                .Execute(FindText:="{{prodi2}}", ReplaceWith:=ComboBoxProdi2.SelectedItem, Replace:=WORD.WdReplace.wdReplaceAll)
+                .Execute(FindText:="{{prodi2}}", ReplaceWith:=ComboBoxProdi2.SelectedItem, Replace:=Word.WdReplace.wdReplaceAll)
             End With
 
             'kode tahun ktm'
             With range.Find
-                .Execute(FindText:="{{tahunKTM}}", ReplaceWith:=TextBoxKTM.Text, Replace:=WORD.WdReplace.wdReplaceAll)
+                .Execute(FindText:="{{tahunKTM}}", ReplaceWith:=TextBoxKTM.Text, Replace:=Word.WdReplace.wdReplaceAll)
 
             End With
 
             With range.Find
-                .Execute(FindText:="{{perbaikan1}}", ReplaceWith:=Dataawal.Text, Replace:=WORD.WdReplace.wdReplaceAll)
+                .Execute(FindText:="{{perbaikan1}}", ReplaceWith:=Dataawal.Text, Replace:=Word.WdReplace.wdReplaceAll)
 
             End With
             With range.Find
-                .Execute(FindText:="{{perbaikan2}}", ReplaceWith:=perbaikan.Text, Replace:=WORD.WdReplace.wdReplaceAll)
+                .Execute(FindText:="{{perbaikan2}}", ReplaceWith:=perbaikan.Text, Replace:=Word.WdReplace.wdReplaceAll)
 
             End With
             With range.Find
-                .Execute(FindText:="{{dataawaltext}}", ReplaceWith:=dataawaltext.Text, Replace:=WORD.WdReplace.wdReplaceAll)
+                .Execute(FindText:="{{dataawaltext}}", ReplaceWith:=dataawaltext.Text, Replace:=Word.WdReplace.wdReplaceAll)
 
             End With
             With range.Find
-                .Execute(FindText:="{{nomorijazah}}", ReplaceWith:=NoIjazah.Text, Replace:=WORD.WdReplace.wdReplaceAll)
+                .Execute(FindText:="{{nomorijazah}}", ReplaceWith:=NoIjazah.Text, Replace:=Word.WdReplace.wdReplaceAll)
 
             End With
             With range.Find
-                .Execute(FindText:="{{nomorsurat2}}", ReplaceWith:=nomor2.Text, Replace:=WORD.WdReplace.wdReplaceAll)
+                .Execute(FindText:="{{nomorsurat2}}", ReplaceWith:=nomor2.Text, Replace:=Word.WdReplace.wdReplaceAll)
 
             End With
             With range.Find
-                .Execute(FindText:="{{nomorsurat3}}", ReplaceWith:=nomor3.Text, Replace:=WORD.WdReplace.wdReplaceAll)
+                .Execute(FindText:="{{nomorsurat3}}", ReplaceWith:=nomor3.Text, Replace:=Word.WdReplace.wdReplaceAll)
 
             End With
 
             With range.Find
-                .Execute(FindText:="{{dataawal}}", ReplaceWith:=dataAwalGlobal, Replace:=WORD.WdReplace.wdReplaceAll)
+                .Execute(FindText:="{{dataawal}}", ReplaceWith:=dataAwalGlobal, Replace:=Word.WdReplace.wdReplaceAll)
 
             End With
             With range.Find
-                .Execute(FindText:="{{usulan}}", ReplaceWith:=usulanGlobal, Replace:=WORD.WdReplace.wdReplaceAll)
+                .Execute(FindText:="{{usulan}}", ReplaceWith:=usulanGlobal, Replace:=Word.WdReplace.wdReplaceAll)
 
             End With
 
@@ -156,10 +156,10 @@ Partial Public Class Form1
             ' The title pairs the letter number with the second student's name, so two letters
             ' with the same number and student share a title.
             newLogEntry.Judul = Nomor.Text & " - " & nama2.Text ' Anda dapat menyesuaikan judulnya
-            newLogEntry.Data1 = nama1.Text
-            newLogEntry.Data2 = nama2.Text
-            newLogEntry.Data3 = npm1.Text
-            newLogEntry.Data4 = npm2.Text
+            newLogEntry.nama1 = nama1.Text
+            newLogEntry.nama2 = nama2.Text
+            newLogEntry.npm1 = npm1.Text
+            newLogEntry.npm2 = npm2.Text
             newLogEntry.DataTanggal = simpantanggal.Text
             newLogEntry.nomorsurat = Nomor.Text
             newLogEntry.datatempat1 = tempatlahir1.Text
@@ -180,8 +180,8 @@ Partial Public Class Form1
             newLogEntry.dataawal = dataawaltext.Text
             newLogEntry.nik1 = nik1.Text
             newLogEntry.nik2 = nik2.Text
-            newLogEntry.Data7 = gender1
-            newLogEntry.Data8 = gender2
+            newLogEntry.gender1 = gender1
+            newLogEntry.gender2 = gender2
             logData.Add(newLogEntry)
             ListLog.Items.Add(newLogEntry.Judul)
             ' Menyimpan log data ke dalam file

@@ -45,73 +45,73 @@ Partial Public Class Form1
                         wdDoc = wdApp.Documents.Open(sktlwordpath, ReadOnly:=True)
 
                         Dim rng As Word.Range = wdDoc.Content
-                        Dim trep As Boolean
+                        Dim replaced As Boolean
 
                         ' Execute returns False when the placeholder is not found, including a
                         ' template that lacks it, so each missing placeholder shows its own
                         ' message, and in the all-rows loop once per row.
-                        trep = rng.Find.Execute(Replace:=Word.WdReplace.wdReplaceAll,
+                        replaced = rng.Find.Execute(Replace:=Word.WdReplace.wdReplaceAll,
                        FindText:="{{SKTLNOMOR}}", ReplaceWith:=NoSuratSKTL.Text)
-                        If Not trep Then
+                        If Not replaced Then
                             MessageBox.Show("Penggantian teks SKTLNOMOR tidak berhasil.")
                         End If
 
-                        trep = rng.Find.Execute(Replace:=Word.WdReplace.wdReplaceAll,
+                        replaced = rng.Find.Execute(Replace:=Word.WdReplace.wdReplaceAll,
                            FindText:="{{BULANSKTL}}", ReplaceWith:=BulanSKTL.SelectedItem)
-                        If Not trep Then
+                        If Not replaced Then
                             MessageBox.Show("Penggantian teks BULANSKTL tidak berhasil.")
                         End If
 
-                        trep = rng.Find.Execute(Replace:=Word.WdReplace.wdReplaceAll,
+                        replaced = rng.Find.Execute(Replace:=Word.WdReplace.wdReplaceAll,
                    FindText:="{{NAMAMHSSKTL}}", ReplaceWith:=NamaSKTL.Text)
-                        If Not trep Then
+                        If Not replaced Then
                             MessageBox.Show("Penggantian teks NAMAMHSSKTL tidak berhasil.")
                         End If
 
-                        trep = rng.Find.Execute(Replace:=Word.WdReplace.wdReplaceAll,
+                        replaced = rng.Find.Execute(Replace:=Word.WdReplace.wdReplaceAll,
                   FindText:="{{TTLSKTL}}", ReplaceWith:=TTLSKTL.Text)
-                        If Not trep Then
+                        If Not replaced Then
                             MessageBox.Show("Penggantian teks TTLSKTL tidak berhasil.")
                         End If
 
-                        trep = rng.Find.Execute(Replace:=Word.WdReplace.wdReplaceAll,
+                        replaced = rng.Find.Execute(Replace:=Word.WdReplace.wdReplaceAll,
               FindText:="{{NPMSKTL}}", ReplaceWith:=NPMSKTL.Text)
-                        If Not trep Then
+                        If Not replaced Then
                             MessageBox.Show("Penggantian teks NPMSKTL tidak berhasil.")
                         End If
 
                         'TEMPLATE PRODI
-                        trep = rng.Find.Execute(Replace:=Word.WdReplace.wdReplaceAll,
+                        replaced = rng.Find.Execute(Replace:=Word.WdReplace.wdReplaceAll,
                FindText:="{{PRODISKTL}}", ReplaceWith:=ComboSKTLPRODI.SelectedItem)
-                        If Not trep Then
+                        If Not replaced Then
                             MessageBox.Show("Penggantian teks PRODISKTL tidak berhasil.")
                         End If
 
                         'TEMPLATE AKre
-                        trep = rng.Find.Execute(Replace:=Word.WdReplace.wdReplaceAll,
+                        replaced = rng.Find.Execute(Replace:=Word.WdReplace.wdReplaceAll,
          FindText:="{{AKRESKTL}}", ReplaceWith:=TextAKreSTKL.Text)
-                        If Not trep Then
+                        If Not replaced Then
                             MessageBox.Show("Penggantian teks AKRESKTL tidak berhasil.")
                         End If
 
                         'TEMPLATE ALAMAT
-                        trep = rng.Find.Execute(Replace:=Word.WdReplace.wdReplaceAll,
+                        replaced = rng.Find.Execute(Replace:=Word.WdReplace.wdReplaceAll,
 FindText:="{{ALAMATSKTL}}", ReplaceWith:=ALAMATSKTL.Text)
-                        If Not trep Then
+                        If Not replaced Then
                             MessageBox.Show("Penggantian teks ALAMATSKTL tidak berhasil.")
                         End If
 
                         'TEMPLATE TANGGALSidang
-                        trep = rng.Find.Execute(Replace:=Word.WdReplace.wdReplaceAll,
+                        replaced = rng.Find.Execute(Replace:=Word.WdReplace.wdReplaceAll,
         FindText:="{{TANGGALSIDANG}}", ReplaceWith:=TanggalSidangSKTL.Text)
-                        If Not trep Then
+                        If Not replaced Then
                             MessageBox.Show("Penggantian teks TANGGALSIDANG tidak berhasil.")
                         End If
 
                         'TEMPLATE TANGGALSurat
-                        trep = rng.Find.Execute(Replace:=Word.WdReplace.wdReplaceAll,
+                        replaced = rng.Find.Execute(Replace:=Word.WdReplace.wdReplaceAll,
 FindText:="{{TANGGALSURAT}}", ReplaceWith:=TanggalSuratSKTL.Text)
-                        If Not trep Then
+                        If Not replaced Then
                             MessageBox.Show("Penggantian teks TANGGALSURAT tidak berhasil.")
                         End If
 
@@ -158,70 +158,70 @@ FindText:="{{TANGGALSURAT}}", ReplaceWith:=TanggalSuratSKTL.Text)
                         wdDoc = wdApp.Documents.Open(sktlwordpath, ReadOnly:=True)
 
                         Dim rng As Word.Range = wdDoc.Content
-                        Dim trep As Boolean
+                        Dim replaced As Boolean
 
-                        trep = rng.Find.Execute(Replace:=Word.WdReplace.wdReplaceAll,
+                        replaced = rng.Find.Execute(Replace:=Word.WdReplace.wdReplaceAll,
                        FindText:="{{SKTLNOMOR}}", ReplaceWith:=NoSuratSKTL.Text)
-                        If Not trep Then
+                        If Not replaced Then
                             MessageBox.Show("Penggantian teks SKTLNOMOR tidak berhasil.")
                         End If
 
-                        trep = rng.Find.Execute(Replace:=Word.WdReplace.wdReplaceAll,
+                        replaced = rng.Find.Execute(Replace:=Word.WdReplace.wdReplaceAll,
                            FindText:="{{BULANSKTL}}", ReplaceWith:=BulanSKTL.SelectedItem)
-                        If Not trep Then
+                        If Not replaced Then
                             MessageBox.Show("Penggantian teks BULANSKTL tidak berhasil.")
                         End If
 
-                        trep = rng.Find.Execute(Replace:=Word.WdReplace.wdReplaceAll,
+                        replaced = rng.Find.Execute(Replace:=Word.WdReplace.wdReplaceAll,
                    FindText:="{{NAMAMHSSKTL}}", ReplaceWith:=NamaSKTL.Text)
-                        If Not trep Then
+                        If Not replaced Then
                             MessageBox.Show("Penggantian teks NAMAMHSSKTL tidak berhasil.")
                         End If
 
-                        trep = rng.Find.Execute(Replace:=Word.WdReplace.wdReplaceAll,
+                        replaced = rng.Find.Execute(Replace:=Word.WdReplace.wdReplaceAll,
                   FindText:="{{TTLSKTL}}", ReplaceWith:=TTLSKTL.Text)
-                        If Not trep Then
+                        If Not replaced Then
                             MessageBox.Show("Penggantian teks TTLSKTL tidak berhasil.")
                         End If
 
-                        trep = rng.Find.Execute(Replace:=Word.WdReplace.wdReplaceAll,
+                        replaced = rng.Find.Execute(Replace:=Word.WdReplace.wdReplaceAll,
               FindText:="{{NPMSKTL}}", ReplaceWith:=NPMSKTL.Text)
-                        If Not trep Then
+                        If Not replaced Then
                             MessageBox.Show("Penggantian teks NPMSKTL tidak berhasil.")
                         End If
 
                         'TEMPLATE PRODI
-                        trep = rng.Find.Execute(Replace:=Word.WdReplace.wdReplaceAll,
+                        replaced = rng.Find.Execute(Replace:=Word.WdReplace.wdReplaceAll,
                FindText:="{{PRODISKTL}}", ReplaceWith:=ComboSKTLPRODI.SelectedItem)
-                        If Not trep Then
+                        If Not replaced Then
                             MessageBox.Show("Penggantian teks PRODISKTL tidak berhasil.")
                         End If
 
                         'TEMPLATE AKre
-                        trep = rng.Find.Execute(Replace:=Word.WdReplace.wdReplaceAll,
+                        replaced = rng.Find.Execute(Replace:=Word.WdReplace.wdReplaceAll,
          FindText:="{{AKRESKTL}}", ReplaceWith:=TextAKreSTKL.Text)
-                        If Not trep Then
+                        If Not replaced Then
                             MessageBox.Show("Penggantian teks AKRESKTL tidak berhasil.")
                         End If
 
                         'TEMPLATE ALAMAT
-                        trep = rng.Find.Execute(Replace:=Word.WdReplace.wdReplaceAll,
+                        replaced = rng.Find.Execute(Replace:=Word.WdReplace.wdReplaceAll,
 FindText:="{{ALAMATSKTL}}", ReplaceWith:=ALAMATSKTL.Text)
-                        If Not trep Then
+                        If Not replaced Then
                             MessageBox.Show("Penggantian teks ALAMATSKTL tidak berhasil.")
                         End If
 
                         'TEMPLATE TANGGALSidang
-                        trep = rng.Find.Execute(Replace:=Word.WdReplace.wdReplaceAll,
+                        replaced = rng.Find.Execute(Replace:=Word.WdReplace.wdReplaceAll,
         FindText:="{{TANGGALSIDANG}}", ReplaceWith:=TanggalSidangSKTL.Text)
-                        If Not trep Then
+                        If Not replaced Then
                             MessageBox.Show("Penggantian teks TANGGALSIDANG tidak berhasil.")
                         End If
 
                         'TEMPLATE TANGGALSurat
-                        trep = rng.Find.Execute(Replace:=Word.WdReplace.wdReplaceAll,
+                        replaced = rng.Find.Execute(Replace:=Word.WdReplace.wdReplaceAll,
 FindText:="{{TANGGALSURAT}}", ReplaceWith:=TanggalSuratSKTL.Text)
-                        If Not trep Then
+                        If Not replaced Then
                             MessageBox.Show("Penggantian teks TANGGALSURAT tidak berhasil.")
                         End If
 

@@ -108,8 +108,8 @@ Partial Public Class Form1
 
         ' Only digits are counted, so spaces or other separators are ignored. For example, "3201
         ' 1234 5678 9012" counts as 16.
-        For Each A In nik1.Text
-            If Char.IsDigit(A) Then digitonlyNIK &= A
+        For Each ch In nik1.Text
+            If Char.IsDigit(ch) Then digitonlyNIK &= ch
 
         Next
         Dim countDigits1 As Integer = digitonlyNIK.Length

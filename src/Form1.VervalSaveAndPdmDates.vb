@@ -11,7 +11,7 @@ Partial Public Class Form1
 
     Private Sub Saveverval_Click(sender As Object, e As EventArgs) Handles Saveverval.Click
         ' Path ke template Word
-        Dim Path As String = "C:\Waduh\PDM\Verval.docx"
+        Dim templatePath As String = "C:\Waduh\PDM\Verval.docx"
 
         ' The filled letter is saved to this temporary path, never over the template, and the
         ' user's chosen file is later copied from here; Finally deletes it.
@@ -22,8 +22,7 @@ Partial Public Class Form1
         Dim Doc As Word.Document = Nothing
 
         Try
-            Dim document As Word.Document = wordApplication.Documents.Open(Path)
-            Doc = document
+            Doc = wordApplication.Documents.Open(templatePath)
 
 
             IsiSuratVerval(Doc)
@@ -99,34 +98,33 @@ Partial Public Class Form1
     ''' Fills the Verval letter's placeholders and its three status marks (size 12) from the form.
     ''' </summary>
     Private Sub IsiSuratVerval(Doc As Word.Document)
-        ' simpan direktori
-        Dim RangeCeka As Word.Range = Doc.Content
+        Dim docContent As Word.Range = Doc.Content
 
         ' Ganti Kata Menggunakan Datepicker
-        RangeCeka.Find.Execute(FindText:="{{nomorverval}}", ReplaceWith:=NomorSuratVerval.Text, Replace:=Word.WdReplace.wdReplaceAll)
+        docContent.Find.Execute(FindText:="{{nomorverval}}", ReplaceWith:=NomorSuratVerval.Text, Replace:=Word.WdReplace.wdReplaceAll)
 
-        RangeCeka.Find.Execute(FindText:="{{namaverval}}", ReplaceWith:=NamaVerval.Text, Replace:=Word.WdReplace.wdReplaceAll)
+        docContent.Find.Execute(FindText:="{{namaverval}}", ReplaceWith:=NamaVerval.Text, Replace:=Word.WdReplace.wdReplaceAll)
 
-        RangeCeka.Find.Execute(FindText:="{{npmverval}}", ReplaceWith:=NPMVerval.Text, Replace:=Word.WdReplace.wdReplaceAll)
+        docContent.Find.Execute(FindText:="{{npmverval}}", ReplaceWith:=NPMVerval.Text, Replace:=Word.WdReplace.wdReplaceAll)
 
 
-        RangeCeka.Find.Execute(FindText:="{{tanggalsurat}}", ReplaceWith:=simpantanggalverval.Text, Replace:=Word.WdReplace.wdReplaceAll)
-        RangeCeka.Find.Execute(FindText:="{{bulanverval}}", ReplaceWith:=ComboBoxROmawi.SelectedItem, Replace:=Word.WdReplace.wdReplaceAll)
-        RangeCeka.Find.Execute(FindText:="{{prodiverval}}", ReplaceWith:=ProdiVerval.Text, Replace:=Word.WdReplace.wdReplaceAll)
-        RangeCeka.Find.Execute(FindText:="{{nomorijazah}}", ReplaceWith:=NomorIjazah.Text, Replace:=Word.WdReplace.wdReplaceAll)
-        RangeCeka.Find.Execute(FindText:="{{tanggalkeluar}}", ReplaceWith:=tglkeluarijazah.Text, Replace:=Word.WdReplace.wdReplaceAll)
-        RangeCeka.Find.Execute(FindText:="{{updatepada}}", ReplaceWith:=hasilUpdateData, Replace:=Word.WdReplace.wdReplaceAll)
+        docContent.Find.Execute(FindText:="{{tanggalsurat}}", ReplaceWith:=simpantanggalverval.Text, Replace:=Word.WdReplace.wdReplaceAll)
+        docContent.Find.Execute(FindText:="{{bulanverval}}", ReplaceWith:=ComboBoxROmawi.SelectedItem, Replace:=Word.WdReplace.wdReplaceAll)
+        docContent.Find.Execute(FindText:="{{prodiverval}}", ReplaceWith:=ProdiVerval.Text, Replace:=Word.WdReplace.wdReplaceAll)
+        docContent.Find.Execute(FindText:="{{nomorijazah}}", ReplaceWith:=NomorIjazah.Text, Replace:=Word.WdReplace.wdReplaceAll)
+        docContent.Find.Execute(FindText:="{{tanggalkeluar}}", ReplaceWith:=tglkeluarijazah.Text, Replace:=Word.WdReplace.wdReplaceAll)
+        docContent.Find.Execute(FindText:="{{updatepada}}", ReplaceWith:=hasilUpdateData, Replace:=Word.WdReplace.wdReplaceAll)
         ' Gabungkan kedua array menjadi string dengan dua baris
         Dim Textsemula As String = String.Join(vbVerticalTab, Nomori(semula))
         Dim Textsebenarnya As String = String.Join(vbVerticalTab, Nomori(sebenarnya))
 
-        RangeCeka.Find.Execute(FindText:="{{s_semula}}", ReplaceWith:=Textsemula, Replace:=Word.WdReplace.wdReplaceAll)
-        RangeCeka.Find.Execute(FindText:="{{s_sebenarnya}}", ReplaceWith:=Textsebenarnya, Replace:=Word.WdReplace.wdReplaceAll)
+        docContent.Find.Execute(FindText:="{{s_semula}}", ReplaceWith:=Textsemula, Replace:=Word.WdReplace.wdReplaceAll)
+        docContent.Find.Execute(FindText:="{{s_sebenarnya}}", ReplaceWith:=Textsebenarnya, Replace:=Word.WdReplace.wdReplaceAll)
 
         ' Each checkbox placeholder becomes a ticked or empty box depending on the matching
         ' CheckBox.
         Dim tandaAntarStatus As String = If(cbAntarStatus.Checked, "☑", "☐")
-        With RangeCeka.Find
+        With docContent.Find
             .ClearFormatting()
             .Text = "{{as}}"
             .Replacement.ClearFormatting()
@@ -144,7 +142,7 @@ Partial Public Class Form1
         Loop
 
         Dim tandaAktifKembali As String = If(cbAktifKembali.Checked, "☑", "☐")
-        With RangeCeka.Find
+        With docContent.Find
             .ClearFormatting()
             .Text = "{{ak}}"
             .Replacement.ClearFormatting()
@@ -158,7 +156,7 @@ Partial Public Class Form1
         Loop
 
         Dim tandaStatusKeluar As String = If(cbStatusKeluar.Checked, "☑", "☐")
-        With RangeCeka.Find
+        With docContent.Find
             .ClearFormatting()
             .Text = "{{sk}}"
             .Replacement.ClearFormatting()
@@ -176,19 +174,19 @@ Partial Public Class Form1
     Private Sub Hasilpdfverval_Click(sender As Object, e As EventArgs) Handles Hasilpdfverval.Click
         Dim wordApp As New Word.Application()
         Dim wordDoc As Word.Document = Nothing
-        Dim pdfFilePath As String = System.IO.Path.GetTempFileName() & ".pdf"
+        Dim tempWordFilePath As String = System.IO.Path.GetTempFileName() & ".pdf"
 
         Try
             wordDoc = wordApp.Documents.Open("C:\Waduh\PDM\Verval.docx", ReadOnly:=True)
             IsiSuratVerval(wordDoc)
-            wordDoc.SaveAs2(pdfFilePath, Word.WdSaveFormat.wdFormatDocumentDefault)
-            ConvertWordToPDF(pdfFilePath, pdfFilePath & ".pdf")
+            wordDoc.SaveAs2(tempWordFilePath, Word.WdSaveFormat.wdFormatDocumentDefault)
+            ConvertWordToPDF(tempWordFilePath, tempWordFilePath & ".pdf")
             wordDoc.Close()
 
             If form2Instance IsNot Nothing AndAlso Not form2Instance.IsDisposed Then
                 form2Instance.Close()
             End If
-            form2Instance = New Form2(pdfFilePath & ".pdf")
+            form2Instance = New Form2(tempWordFilePath & ".pdf")
             form2Instance.Show()
         Catch ex As Exception
             MessageBox.Show("Terjadi kesalahan: " & ex.Message)
