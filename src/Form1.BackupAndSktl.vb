@@ -341,8 +341,7 @@ Partial Public Class Form1
             Dim result As Object = cmd.ExecuteScalar()
 
             If result IsNot Nothing Then
-                Dim akreditasi As String = CleanWhitespace(result.ToString())
-                TextAKreSTKL.Text = akreditasi
+                TextAKreSTKL.Text = CleanWhitespace(result.ToString())
             Else
                 TextAKreSTKL.Text = "-"
             End If

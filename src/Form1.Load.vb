@@ -401,18 +401,15 @@ Partial Public Class Form1
     Private Sub TampilkanTanggal(ByVal tanggal As DateTime)
         ' The month name comes from the current culture's "MMMM" format. The day is not padded, so
         ' day 5 gives "5", not "05".
-        Dim hasilTanggal As String = tanggal.Day.ToString() & " " & tanggal.ToString("MMMM") & " " & tanggal.Year.ToString()
-        simpantanggal.Text = hasilTanggal
+        simpantanggal.Text = tanggal.Day.ToString() & " " & tanggal.ToString("MMMM") & " " & tanggal.Year.ToString()
     End Sub
 
     Private Sub TampilkanTanggal2(ByVal tanggal2 As DateTime)
-        Dim hasilTanggal2 As String = tanggal2.Day.ToString() & " " & tanggal2.ToString("MMMM") & " " & tanggal2.Year.ToString()
-        simpantanggalverval.Text = hasilTanggal2
+        simpantanggalverval.Text = tanggal2.Day.ToString() & " " & tanggal2.ToString("MMMM") & " " & tanggal2.Year.ToString()
     End Sub
 
     Private Sub TampilkanTanggal3(ByVal tanggal3 As DateTime)
-        Dim hasilTanggal3 As String = tanggal3.Day.ToString() & " " & tanggal3.ToString("MMMM") & " " & tanggal3.Year.ToString()
-        tglkeluarijazah.Text = hasilTanggal3
+        tglkeluarijazah.Text = tanggal3.Day.ToString() & " " & tanggal3.ToString("MMMM") & " " & tanggal3.Year.ToString()
     End Sub
 
     ''' <summary>

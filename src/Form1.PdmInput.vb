@@ -41,10 +41,6 @@ Partial Public Class Form1
         If npm1.Text.Length >= 4 Then
             Dim DuaAngkaKedua As String = npm1.Text.Substring(2, 2) ' Karakter ke-3 dan ke-4 dari npm1.Text
 
-            Dim DuaAngkaPertama As String = npm1.Text.Substring(0, 2) ' 2 karakter pertama dari npm1.Text
-            Dim NoSiswa As Integer
-            Integer.TryParse(DuaAngkaPertama, NoSiswa)
-
             karakterS = npm1.Text(3) ' Mendapatkan karakter ke-4 dari npm1.Text
 
             ' Panggil NoIjazah_TextChanged
@@ -155,10 +151,6 @@ Partial Public Class Form1
 
         If npm2.Text.Length >= 4 Then
             Dim DuaAngkaKedua As String = npm2.Text.Substring(2, 2) ' Karakter ke-3 dan ke-4 dari npm2.Text
-
-            Dim DuaAngkaPertama As String = npm2.Text.Substring(0, 2) ' 2 karakter pertama dari npm2.Text
-            Dim NoSiswa As Integer
-            Integer.TryParse(DuaAngkaPertama, NoSiswa)
 
             Dim karakterS As Char ' Menyimpan karakter ke-4 dari npm2.Text
             karakterS = npm2.Text(3) ' Mendapatkan karakter ke-4 dari npm2.Text

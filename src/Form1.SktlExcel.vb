@@ -60,10 +60,9 @@ Partial Public Class Form1
     'Fungsi Tombol Clear
     Private Sub ClearSKTL_Click(sender As Object, e As EventArgs) Handles ClearSKTL.Click
         NoSuratSKTL.Clear()
-        Dim currentMonth As Integer = DateTime.Now.Month
         ' The month resets to what GetBulanRomawi returns for the current month instead of being
         ' emptied.
-        BulanSKTL.SelectedItem = GetBulanRomawi(currentMonth)
+        BulanSKTL.SelectedItem = GetBulanRomawi(DateTime.Now.Month)
         NamaSKTL.Clear()
         NPMSKTL.Clear()
         TTLSKTL.Clear()
@@ -99,11 +98,8 @@ Partial Public Class Form1
             ' ExecuteScalar gives Nothing when no row matches; a null field gives DBNull, which
             ' shows as an empty string.
             If result IsNot Nothing Then
-                ' Tampilkan hasil
-                Dim output As String = CleanWhitespace(result.ToString())
-
                 ' Tampilkan hasil pada TextBox
-                TextAKreSTKL.Text = output
+                TextAKreSTKL.Text = CleanWhitespace(result.ToString())
             Else
                 ' Jika tidak ada hasil
                 TextAKreSTKL.Text = "-"

@@ -109,10 +109,9 @@ Partial Public Class Form1
         tempFilePaths.Clear()
         originalFilePath = "C:\Waduh\SKTL\SKTLWord.docx"
 
-        Dim rangeText = pilihcetak.Text
         Dim endRow As Integer
         Dim startRow As Integer
-        If Not ParsePrintRange(rangeText, startRow, endRow) Then
+        If Not ParsePrintRange(pilihcetak.Text, startRow, endRow) Then
             MessageBox.Show("Format salah contohnya 1-3")
             Return
         End If

@@ -308,8 +308,7 @@ Partial Public Class Form1
             g2 = "Perempuan"
         End If
 
-        Dim isDifferent As Boolean = (g1 <> g2)
-        cbSalahJenisKelamin.Checked = isDifferent
+        cbSalahJenisKelamin.Checked = (g1 <> g2)
     End Sub
 
     Private Sub cowo2_CheckedChanged(sender As Object, e As EventArgs) Handles cowo2.CheckedChanged
@@ -346,12 +345,10 @@ Partial Public Class Form1
         dataAwalListGlobal.Clear()
         usulanListGlobal.Clear()
 
-        Dim hasilListDataAwal As String
         ' The counter advances only for ticked items, so numbering stays consecutive. Both lists
         ' share each number, so original and proposed entries pair up. For example, with Nama and
         ' NIK ticked they are 1) Nama and 2) NIK.
         Dim counter As Integer = 1
-        Dim hasilListUsulan As String
 
         If cbSalahNama.Checked Then
             dataAwalListGlobal.Add(counter.ToString() & ") Nama: " & nama1.Text)
@@ -391,11 +388,8 @@ Partial Public Class Form1
 
         ' The global strings use vbVerticalTab as the separator, unlike the vbCrLf used for the
         ' on-screen text below.
-        hasilListDataAwal = String.Join(vbVerticalTab, dataAwalListGlobal)
-        hasilListUsulan = String.Join(vbVerticalTab, usulanListGlobal)
-
-        dataAwalGlobal = hasilListDataAwal
-        usulanGlobal = hasilListUsulan
+        dataAwalGlobal = String.Join(vbVerticalTab, dataAwalListGlobal)
+        usulanGlobal = String.Join(vbVerticalTab, usulanListGlobal)
 
         RichTextBox1.Text = "=== DATA AWAL ===" & vbCrLf & String.Join(vbCrLf, dataAwalListGlobal) & vbCrLf & vbCrLf & "=== DATA USULAN ===" & vbCrLf & String.Join(vbCrLf, usulanListGlobal)
 

@@ -47,11 +47,11 @@ Partial Public Class Form1
             logBaru.periode1 = PeriodeKeluar1.Text
             logBaru.periode2 = PeriodeKeluar2.Text
             ' Converting a Date to String follows the current culture's format.
-            logBaru.tanggallulus = CType(DateTimeTglKeluarIjazah.Value, String)
-            logBaru.tanggalverval = CType(DateTimePicker2.Value, String)
-            logBaru.prodivervalnih = CType(ProdiVerval.SelectedItem, String)
-            logBaru.bulanromawiverval = CType(ComboBoxROmawi.SelectedItem, String)
-            logBaru.detailkeluar = CType(statusKeluar, String)
+            logBaru.tanggallulus = DateTimeTglKeluarIjazah.Value
+            logBaru.tanggalverval = DateTimePicker2.Value
+            logBaru.prodivervalnih = ProdiVerval.SelectedItem
+            logBaru.bulanromawiverval = ComboBoxROmawi.SelectedItem
+            logBaru.detailkeluar = statusKeluar
             'CHECK LOG NEW
             logBaru.hasilUpdate_Data = hasilUpdateData
 
