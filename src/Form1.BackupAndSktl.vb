@@ -1,6 +1,5 @@
 Imports System.IO
 Imports System.Data.OleDb
-Imports Excel = Microsoft.Office.Interop.Excel
 Imports System.Runtime.InteropServices
 
 Partial Public Class Form1

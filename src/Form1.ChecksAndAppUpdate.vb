@@ -1,6 +1,4 @@
 Imports System.Net
-Imports System.Security
-Imports System.Security.Principal
 
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
@@ -263,7 +261,7 @@ Partial Public Class Form1
     End Sub
 #End Region
 
-#Region "Profil GooglePlay Saat Energi Masuk"
+#Region "Profil GooglePlay"
     Private Sub Label44_Click(sender As Object, e As EventArgs) Handles Label44.Click
         Dim url As String = "https://play.google.com/store/apps/developer?id=Sample+Developer"
         Try
@@ -356,7 +354,7 @@ Partial Public Class Form1
     End Sub
 #End Region
 
-#Region "Titik Koma Spasi Huruf Hanya"
+#Region "Huruf, Spasi dan Minus Saja"
     Private Sub NamaVerval_KeyPress(sender As Object, e As KeyPressEventArgs) Handles NamaVerval.KeyPress
         ' Control characters are allowed so that Backspace still works.
         If Char.IsLetter(e.KeyChar) OrElse Char.IsControl(e.KeyChar) OrElse e.KeyChar = " "c OrElse e.KeyChar = "-"c Then

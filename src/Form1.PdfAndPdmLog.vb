@@ -1,12 +1,8 @@
-Imports System.IO
-Imports System.IO.IsolatedStorage
 Imports System.Runtime.InteropServices
 Imports Microsoft.Office.Interop
 
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
-
-    ' Di bagian atas kelas Form1
 
     ''' <summary>
     ''' Any failure here is shown in a message box and not rethrown, so the caller cannot tell
@@ -123,8 +119,5 @@ Partial Public Class Form1
         End If
     End Sub
 
-
-#Region "Region name"
-#End Region
 
 End Class

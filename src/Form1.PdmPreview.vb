@@ -1,4 +1,3 @@
-Imports System.IO
 Imports Microsoft.Office.Interop.Word
 Imports System.Runtime.InteropServices
 

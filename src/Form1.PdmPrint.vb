@@ -1,5 +1,4 @@
 Imports System.Runtime.InteropServices
-Imports Microsoft.Office.Interop
 
 Partial Public Class Form1
 

@@ -1,8 +1,6 @@
 Imports System.Data.OleDb
-Imports Microsoft.Office.Interop.Excel
 Imports Microsoft.Office.Interop
 Imports System.Text.RegularExpressions
-Imports System.IO
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 

@@ -1,10 +1,6 @@
-Imports System
 Imports System.Runtime.InteropServices
-Imports System.Drawing.Printing
 Imports Microsoft.Office.Interop
-Imports Microsoft.Office.Interop.Word
 Imports System.IO
-Imports Excel = Microsoft.Office.Interop.Excel
 
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form

@@ -1,14 +1,11 @@
-Imports Excel = Microsoft.Office.Interop.Excel
-Imports Microsoft.VisualBasic.FileIO
 Imports System.IO
-Imports System.Data.OleDb
 Imports System.Runtime.InteropServices
 Imports Microsoft.Office.Interop
 
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-#Region "UPDATEAN"
+#Region "Cetak SKTL"
     ''' <summary>
     ''' Each call starts its own Word instance, opens the file read-only and quits Word at the end.
     ''' Setting ActivePrinter sends PrintOut to the chosen printer rather than Word's default.

@@ -1,9 +1,3 @@
-Imports System.IO
-Imports System.Reflection.Emit
-Imports System.Security.Cryptography
-Imports System.ComponentModel
-Imports System.Text.Encoding
-
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
     Private tempFilePaths As New List(Of String)()  ' Menyimpan jalur file sementara

@@ -1,7 +1,4 @@
 Imports System.IO
-Imports System.Data.SqlClient
-Imports Ehehe.Form1
-Imports System.Security.Cryptography
 Imports System.Runtime.InteropServices
 
 Partial Public Class Form1

@@ -1,5 +1,3 @@
-Imports System.Data.OleDb
-Imports System.ComponentModel
 Imports Microsoft.Office.Interop ' Impor namespace Word
 Imports System.Runtime.InteropServices
 Partial Public Class Form1
