@@ -19,10 +19,10 @@ Partial Public Class Form1
         Dim wordApp As New Microsoft.Office.Interop.Word.Application()
         Dim doc As Microsoft.Office.Interop.Word.Document = Nothing
 
-    Try
-      ' Buka template dokumen Word
-      doc = wordApp.Documents.Open(templatePath)
-      Dim range As Microsoft.Office.Interop.Word.Range
+        Try
+            ' Buka template dokumen Word
+            doc = wordApp.Documents.Open(templatePath)
+            Dim range As Microsoft.Office.Interop.Word.Range
 
             ' Ganti placeholder dengan data dari Textbox
             Dim find As Microsoft.Office.Interop.Word.Find
