@@ -1,4 +1,4 @@
-''' <summary>The letters through the Office stand-in: preview, save and print (jobs 3-5, 10-12, 17-20).</summary>
+''' <summary>The letters through the Office stand-in: preview, save and print.</summary>
 Public Class LetterTests
     Public Shared Sub FillPdm(f As Ehehe.Form1)
         f.Nomor.Text = "12"

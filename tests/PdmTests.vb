@@ -1,6 +1,6 @@
 Imports System.Reflection
 
-''' <summary>The PDM tab's own rules: form, log, clear, backups (jobs 2, 6, 7, 8).</summary>
+''' <summary>The PDM tab's own rules: form, log, clear, backups.</summary>
 Public Class PdmTests
     <Fact>
     Public Sub DifferencesTickTheErrorsAndFillTheDataBox()

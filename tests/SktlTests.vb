@@ -1,4 +1,4 @@
-''' <summary>The SKTL tab's programme and accreditation from the Access table, range print, Ubah Data and the links (jobs 16, 20, 21, 22).</summary>
+''' <summary>The SKTL tab's programme and accreditation from the Access table, range print, Ubah Data and the links.</summary>
 Public Class SktlTests
     <Fact>
     Public Sub NpmAndChoiceLookUpTheAccreditation()

@@ -1,6 +1,6 @@
 Imports System.Net
 
-''' <summary>The update tab against a local server that serves stubs/update-server (jobs 23, 24, 25).</summary>
+''' <summary>The update tab against a local server that serves stubs/update-server.</summary>
 Public Class UpdateTests
     ''' <summary>Serves LogUpdate.txt from stubs/update-server and the given version on 127.0.0.1.</summary>
     Private Shared Function Serve(version As String) As HttpListener

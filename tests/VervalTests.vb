@@ -1,4 +1,4 @@
-''' <summary>The Verval tab: its form, preview, clear, log and backup (jobs 9, 10, 13, 14, 15).</summary>
+''' <summary>The Verval tab: its form, preview, clear, log and backup.</summary>
 Public Class VervalTests
     <Fact>
     Public Sub NpmGuessesTheProgrammeThatTheLogKeeps()
