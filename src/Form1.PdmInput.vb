@@ -34,14 +34,14 @@ Partial Public Class Form1
             ' NIM comparison after the copy.
             npm2.Text = npm1.Text
         End If
-        Dim karakterS As Char ' Menyimpan karakter ke-4 dari npm1.Text
+        Dim karakterKe4 As Char ' Menyimpan karakter ke-4 dari npm1.Text
 
         ' At least four characters are needed for Substring(2, 2) and Text(3); shorter input
         ' clears the programme.
         If npm1.Text.Length >= 4 Then
             Dim DuaAngkaKedua As String = npm1.Text.Substring(2, 2) ' Karakter ke-3 dan ke-4 dari npm1.Text
 
-            karakterS = npm1.Text(3) ' Mendapatkan karakter ke-4 dari npm1.Text
+            karakterKe4 = npm1.Text(3) ' Mendapatkan karakter ke-4 dari npm1.Text
 
             ' Panggil NoIjazah_TextChanged
             NoIjazah_TextChanged(sender, e)
@@ -49,7 +49,7 @@ Partial Public Class Form1
 
             ' When the fourth character is "4", the programme comes from NoIjazah instead of from
             ' the two-digit code.
-            If karakterS = "4" Then
+            If karakterKe4 = "4" Then
                 ' Periksa nilai NoIjazah dan atur ComboBoxProdi
                 Dim ijazahText As String = NoIjazah.Text.Trim.ToUpper()
 
@@ -152,14 +152,14 @@ Partial Public Class Form1
         If npm2.Text.Length >= 4 Then
             Dim DuaAngkaKedua As String = npm2.Text.Substring(2, 2) ' Karakter ke-3 dan ke-4 dari npm2.Text
 
-            Dim karakterS As Char ' Menyimpan karakter ke-4 dari npm2.Text
-            karakterS = npm2.Text(3) ' Mendapatkan karakter ke-4 dari npm2.Text
+            Dim karakterKe4 As Char ' Menyimpan karakter ke-4 dari npm2.Text
+            karakterKe4 = npm2.Text(3) ' Mendapatkan karakter ke-4 dari npm2.Text
 
             ' Panggil NoIjazah_TextChanged
             NoIjazah_TextChanged(sender, e)
 
 
-            If karakterS = "4" Then
+            If karakterKe4 = "4" Then
                 ' Periksa nilai NoIjazah dan atur ComboBoxProdi
                 Dim ijazahText As String = NoIjazah.Text.Trim.ToUpper()
 

@@ -50,54 +50,54 @@ Partial Public Class Form1
 
             ' A ticked box when the checkbox is checked and an empty box otherwise. The same
             ' pattern is used for {{ak}} and {{sk}}.
-            Dim replacementText As String = If(cbAntarStatus.Checked, "☑", "☐")
+            Dim tandaAntarStatus As String = If(cbAntarStatus.Checked, "☑", "☐")
 
             With template.Find
                 .ClearFormatting()
                 .Text = "{{as}}"
                 .Replacement.ClearFormatting()
-                .Replacement.Text = replacementText
+                .Replacement.Text = tandaAntarStatus
                 .Execute(Replace:=Microsoft.Office.Interop.Word.WdReplace.wdReplaceAll)
             End With
 
             ' This must run after the replace above, or the new glyph is not there yet to be
             ' found. Duplicate gives the loop its own range to narrow.
-            Dim range As Microsoft.Office.Interop.Word.Range = wordDoc.Content.Duplicate
+            Dim antarStatusRange As Microsoft.Office.Interop.Word.Range = wordDoc.Content.Duplicate
             ' Find.Execute narrows the range onto each match it finds, and the next call searches
             ' on from there until no match is left. Every copy of this glyph in the whole document
             ' is resized, including copies that were already in the template.
-            While range.Find.Execute(FindText:=replacementText)
-                range.Font.Size = 12 ' Ubah 12 sesuai ukuran font yang diinginkan
+            While antarStatusRange.Find.Execute(FindText:=tandaAntarStatus)
+                antarStatusRange.Font.Size = 12 ' Ubah 12 sesuai ukuran font yang diinginkan
             End While
 
-            Dim replacementText2 As String = If(cbAktifKembali.Checked, "☑", "☐")
+            Dim tandaAktifKembali As String = If(cbAktifKembali.Checked, "☑", "☐")
 
             With template.Find
                 .ClearFormatting()
                 .Text = "{{ak}}"
                 .Replacement.ClearFormatting()
-                .Replacement.Text = replacementText2
+                .Replacement.Text = tandaAktifKembali
                 .Execute(Replace:=Microsoft.Office.Interop.Word.WdReplace.wdReplaceAll)
             End With
 
-            Dim range2 As Microsoft.Office.Interop.Word.Range = wordDoc.Content.Duplicate
-            While range2.Find.Execute(FindText:=replacementText2)
-                range2.Font.Size = 12 ' Ubah 12 sesuai ukuran font yang diinginkan
+            Dim aktifKembaliRange As Microsoft.Office.Interop.Word.Range = wordDoc.Content.Duplicate
+            While aktifKembaliRange.Find.Execute(FindText:=tandaAktifKembali)
+                aktifKembaliRange.Font.Size = 12 ' Ubah 12 sesuai ukuran font yang diinginkan
             End While
 
-            Dim replacementText3 As String = If(cbStatusKeluar.Checked, "☑", "☐")
+            Dim tandaStatusKeluar As String = If(cbStatusKeluar.Checked, "☑", "☐")
 
             With template.Find
                 .ClearFormatting()
                 .Text = "{{sk}}"
                 .Replacement.ClearFormatting()
-                .Replacement.Text = replacementText3
+                .Replacement.Text = tandaStatusKeluar
                 .Execute(Replace:=Microsoft.Office.Interop.Word.WdReplace.wdReplaceAll)
             End With
 
-            Dim range3 As Microsoft.Office.Interop.Word.Range = wordDoc.Content.Duplicate
-            While range3.Find.Execute(FindText:=replacementText3)
-                range3.Font.Size = 12 ' Ubah 12 sesuai ukuran font yang diinginkan
+            Dim statusKeluarRange As Microsoft.Office.Interop.Word.Range = wordDoc.Content.Duplicate
+            While statusKeluarRange.Find.Execute(FindText:=tandaStatusKeluar)
+                statusKeluarRange.Font.Size = 12 ' Ubah 12 sesuai ukuran font yang diinginkan
             End While
 
             ' Saving to the temp path leaves the file at templatePath unchanged, so its
